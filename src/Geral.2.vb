@@ -84,8 +84,8 @@ Partial Public Class Geral
         ArthAng.Top = 200
         ArthAng.Left = 5
 
-        Me.Width = 800
-        Me.Height = 600
+        ' The window's size is not set here: AbrirConfigs restores it before the first Load, and
+        ' a language change reruns this Sub.
 
         With Diagrama
             ' The diagram form is sized from R with fixed margins. For example, R = 200 gives a

@@ -502,14 +502,14 @@ Er:
                 ' The save name is cleared before Application.Exit, so any further Closing for
                 ' this form goes through the branch without a prompt.
                 Salvardlg.FileName = ""
-                Application.Exit()
+                ' Closing the main window ends the program. Application.Exit here made Mono raise
+                ' this event again without end.
             Else
                 'Se o usuário cancelar o fechamento, cancelar o evento fechar.
                 e.Cancel = True
             End If
         Else
             'Caso já tenha sido salvo, ou nada tenha sido mexido, fechar normalmente.
-            Application.Exit()
         End If
     End Sub
 

@@ -1,0 +1,116 @@
+
+
+
+''' <summary>
+''' Runs the program's own start (My.Application: the Startup event, then Geral as the main form)
+''' on a thread of its own, against a temporary application-data folder that holds the shipped
+''' language files, and answers its modal dialogs the way a user would.
+''' </summary>
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Friend Module Session
+
+    Public ReadOnly AppData As String = IOPath.Combine(IOPath.GetTempPath(), "ester21-tests-" & Guid.NewGuid().ToString("N"))
+    Public ReadOnly Folder As String = IOPath.Combine(AppData, "Ester 2.1")
+    Public ReadOnly Work As String = IOPath.Combine(AppData, "work")
+
+    Private ReadOnly Answers As New Queue(Of Action(Of Form))
+    Public ReadOnly Messages As New List(Of String)
+    Private failure As Exception
+
+    Sub New()
+        ' Under Mono the per-user application-data folder is $XDG_CONFIG_HOME.
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", AppData)
+        Directory.CreateDirectory(IOPath.Combine(Folder, "Languages"))
+        Directory.CreateDirectory(Work)
+        For Each f In Directory.GetFiles(IOPath.Combine(AppDomain.CurrentDomain.BaseDirectory, "Languages"))
+            File.Copy(f, IOPath.Combine(Folder, "Languages", IOPath.GetFileName(f)), True)
+        Next
+    End Sub
+
+    Public ReadOnly Property Forms As ester21.My.MyProject.MyForms
+        Get
+            Return ester21.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Starts the program, runs body once its main window shows, then closes the window.</summary>
+    Public Sub Run(body As Action, Optional keepSettings As Boolean = False)
+        If Not keepSettings Then File.Delete(IOPath.Combine(Folder, "Configs.con"))
+        failure = Nothing
+        Answers.Clear()
+        Messages.Clear()
+        Dim t As New Threading.Thread(
+            Sub()
+                Dim app As New ester21.My.MyApplication()
+                AddHandler app.Startup,
+                    Sub(s, e)
+                        Dim answerer As New Timer With {.Interval = 150}
+                        AddHandler answerer.Tick, AddressOf AnswerDialog
+                        answerer.Start()
+                        Dim starter As New Timer With {.Interval = 200}
+                        AddHandler starter.Tick,
+                            Sub()
+                                starter.Stop()
+                                Try
+                                    body()
+                                Catch ex As Exception
+                                    If failure Is Nothing Then failure = ex
+                                End Try
+                                ' Closing asks to save when a file name is set: answer No.
+                                Answers.Clear()
+                                Answers.Enqueue(Reply(DialogResult.No))
+                                Forms.Geral.Close()
+                            End Sub
+                        starter.Start()
+                    End Sub
+                app.Run(New String() {})
+            End Sub)
+        t.SetApartmentState(Threading.ApartmentState.STA)
+        t.Start()
+        If Not t.Join(TimeSpan.FromMinutes(3)) Then
+            t.Abort()
+            Throw New TimeoutException("the program did not close")
+        End If
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>Queues the answer to the next modal dialog the program opens.</summary>
+    Public Sub Expect(answer As Action(Of Form))
+        Answers.Enqueue(answer)
+    End Sub
+
+    Private Sub AnswerDialog(sender As Object, e As EventArgs)
+        Try
+            AnswerOpenDialog()
+        Catch ex As Exception
+            If failure Is Nothing Then failure = ex
+        End Try
+    End Sub
+
+    Private Sub AnswerOpenDialog()
+        Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
+        If dialog Is Nothing Then Return
+        Dim text = MessageText(dialog)
+        If text IsNot Nothing Then Messages.Add(text)
+        If Answers.Count = 0 Then
+            If failure Is Nothing Then failure = New Exception("unexpected dialog: " & If(text, dialog.Text))
+            dialog.DialogResult = DialogResult.Cancel
+            Return
+        End If
+        Answers.Dequeue()(dialog)
+    End Sub
+
+    ''' <summary>The text of a message box, or Nothing for another dialog.</summary>
+    Private Function MessageText(dialog As Form) As String
+        Dim field = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If field Is Nothing Then Return Nothing
+        Return CStr(field.GetValue(dialog))
+    End Function
+
+    ''' <summary>Presses the message box's button for result.</summary>
+    Public Function Reply(result As DialogResult) As Action(Of Form)
+        Return Sub(f) f.DialogResult = result
+    End Function
+
+End Module
