@@ -102,9 +102,9 @@ Public Class Dados
     Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
         If Me.ListView1.SelectedItems.Count > 0 Then
             For Each it In Me.ListView1.SelectedItems
-                If it.SubItems(2).Text = "Plano" Then
+                If it.SubItems(2).Text = Split(strings(1), ";")(0) Then
                     Call Funcoes.Desenhar(0, Diagrama.PictureBox1.Image, New Pen((it.SubItems(3).ForeColor), 1), Diagrama.PictureBox1, it.Text + "/" + it.SubItems(1).Text)
-                ElseIf it.SubItems(2).Text = "Linha" Then
+                ElseIf it.SubItems(2).Text = Split(strings(1), ";")(1) Then
                     Call Funcoes.Desenhar(1, Diagrama.PictureBox1.Image, New Pen((it.SubItems(3).ForeColor), 2), Diagrama.PictureBox1, it.Text + "/" + it.SubItems(1).Text)
                 End If
             Next

@@ -210,7 +210,7 @@ erro:   FileClose(1)
                 For Each i In mnuArquivosRecentes.DropDownItems
                     If i.Text = nome(0) Then
                         i.Text = b(0)
-                        i.Tag = ArthAng
+                        i.Tag = New Object() {"/", is_ArthAng}
                         i.ToolTipText = Salvardlg.FileName
                         Exit For
                     End If

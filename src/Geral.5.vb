@@ -8,7 +8,7 @@ Partial Public Class Geral
 
     Structure Recente
         Public Text As String
-        Public Tag As String
+        Public Tag As Object
         Public ToolTipText As String
         Public ForeColor As Color
     End Structure
@@ -192,19 +192,19 @@ Partial Public Class Geral
     End Sub
 
     Private Sub ComoLineamentosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComoLineamentosToolStripMenuItem.Click
-        Importar_dados("Lineamento", ",")
+        Importar_dados("L", ",")
     End Sub
 
     Private Sub ComoPlanosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComoPlanosToolStripMenuItem.Click
-        Importar_dados("Plano", ",")
+        Importar_dados("P", ",")
     End Sub
 
     Private Sub ComoLineamentosToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComoLineamentosToolStripMenuItem1.Click
-        Importar_dados("Lineamento", ";")
+        Importar_dados("L", ";")
     End Sub
 
     Private Sub ComoPlanosToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComoPlanosToolStripMenuItem1.Click
-        Importar_dados("Plano", ";")
+        Importar_dados("P", ";")
     End Sub
 
     'Função Importar dados com um parâmetro opcional que vale falso caso não atribuído
@@ -305,39 +305,39 @@ Er:
     End Sub
 
     Private Sub ComoPlanoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComoPlanoToolStripMenuItem.Click
-        Importar_dados("Plano", " ")
+        Importar_dados("P", " ")
     End Sub
 
     Private Sub ComoLineamentosToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComoLineamentosToolStripMenuItem2.Click
-        Importar_dados("Lineamento", " ")
+        Importar_dados("L", " ")
     End Sub
 
     Private Sub ComoPlanosToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComoPlanosToolStripMenuItem2.Click
-        Importar_dados("Plano", vbTab)
+        Importar_dados("P", vbTab)
     End Sub
 
     Private Sub ComoLineamentosToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComoLineamentosToolStripMenuItem3.Click
-        Importar_dados("Lineamento", vbTab)
+        Importar_dados("L", vbTab)
     End Sub
 
     Private Sub DadosSeparadosPorVírgulaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DadosSeparadosPorVírgulaToolStripMenuItem.Click
-        Importar_dados("Plano", ",", True)
+        Importar_dados("P", ",", True)
         ' After the import, the Arthaud-Angelier window is opened on the loaded data.
         MétDeArthaudEAngelierToolStripMenuItem_Click(sender, e)
     End Sub
 
     Private Sub DadosSeparadosPorPontoEVírgulaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DadosSeparadosPorPontoEVírgulaToolStripMenuItem.Click
-        Importar_dados("Plano", ";", True)
+        Importar_dados("P", ";", True)
         MétDeArthaudEAngelierToolStripMenuItem_Click(sender, e)
     End Sub
 
     Private Sub DadosSeparadosPorTabToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DadosSeparadosPorTabToolStripMenuItem.Click
-        Importar_dados("Plano", vbTab, True)
+        Importar_dados("P", vbTab, True)
         MétDeArthaudEAngelierToolStripMenuItem_Click(sender, e)
     End Sub
 
     Private Sub DadosSeparadosPorEspaçoÚnicoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DadosSeparadosPorEspaçoÚnicoToolStripMenuItem.Click
-        Importar_dados("Plano", " ", True)
+        Importar_dados("P", " ", True)
         MétDeArthaudEAngelierToolStripMenuItem_Click(sender, e)
     End Sub
 

@@ -113,4 +113,48 @@ Friend Module Session
         Return Sub(f) f.DialogResult = result
     End Function
 
+    ''' <summary>Types path into a file dialog's name box and presses its Open or Save button.</summary>
+    Public Function ChooseFile(path As String) As Action(Of Form)
+        Return Sub(f)
+                   f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                   f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>Calls a handler the form keeps private, as its control's event would.</summary>
+    Public Sub Raise(target As Object, handler As String, e As EventArgs)
+        target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {target, e})
+    End Sub
+
+    ''' <summary>Writes a file of the given lines in the work folder and returns its path.</summary>
+    Public Function WorkFile(name As String, ParamArray lines As String()) As String
+        Dim p = IOPath.Combine(Work, name)
+        File.WriteAllText(p, String.Join(vbCrLf, lines) & If(lines.Length > 0, vbCrLf, ""))
+        Return p
+    End Function
+
+    ''' <summary>Where the net (radius 200) puts a point of an azimuth/plunge on the lower hemisphere.</summary>
+    Public Function NetPoint(azimuth As Double, plunge As Double) As Point
+        Dim net = Forms.Diagrama.PictureBox1.Image
+        Dim r = 200 * Math.Sqrt(2) * Math.Sin((90 - plunge) / 2 * Math.PI / 180)
+        Return New Point(CInt(net.Width / 2 + r * Math.Sin(azimuth * Math.PI / 180)), CInt(net.Height / 2 + 10 - r * Math.Cos(azimuth * Math.PI / 180)))
+    End Function
+
+    ''' <summary>True when the net shows colour c at p or next to it (the drawing is smoothed).</summary>
+    Public Function NetShows(p As Point, c As Color) As Boolean
+        Dim net = CType(Forms.Diagrama.PictureBox1.Image, Bitmap)
+        For x = p.X - 1 To p.X + 1
+            For y = p.Y - 1 To p.Y + 1
+                Dim n = net.GetPixel(x, y)
+                If Math.Abs(CInt(n.R) - c.R) < 60 AndAlso Math.Abs(CInt(n.G) - c.G) < 60 AndAlso Math.Abs(CInt(n.B) - c.B) < 60 Then Return True
+            Next
+        Next
+        Return False
+    End Function
+
+    ''' <summary>The table's rows as "azimuth/dip/type/colour".</summary>
+    Public Function Rows() As String()
+        Return Forms.Dados.ListView1.Items.Cast(Of ListViewItem)().Select(Function(i) String.Join("/", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))).ToArray()
+    End Function
+
 End Module
