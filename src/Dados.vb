@@ -217,7 +217,7 @@ Public Class Dados
             If Me.txtTipo2.Text <> "" Then
                 Me.ListView1.SelectedItems(i).SubItems(2).Text = Me.txtTipo2.Text
             End If
-            If Me.txtTipoLin2.Text <> "" Then
+            If Geral.is_ArthAng AndAlso Me.txtTipoLin2.Text <> "" Then
                 Dim aux = Me.txtTipoLin2.Text
                 ' Fault sense names in strings(3) must keep the order N;I;S;D;x. Geral.TipoFalha
                 ' is also left set as a side effect.

@@ -129,8 +129,9 @@ Public Class InserirDados
         Next
         copyboard = String.Join(vbNewLine, a)
         ' coloca tabs e brs na caixa de dados
-        txtDados.Text = Strings(0).Replace("{newline}", vbNewLine) & vbNewLine & copyboard
+        ' Shown first: its first Load puts the instructions alone in the box.
         Me.Show()
+        txtDados.Text = Strings(0).Replace("{newline}", vbNewLine) & vbNewLine & copyboard
     End Function
 
     Private Sub txtDados_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDados.KeyDown
