@@ -207,7 +207,7 @@ Public Class ArthAng
         If txtazilin.Text = "---" Then aux(0) = 361
         If txtmerlin.Text = "--" Then aux(1) = 91
 
-        Dados.Inserir(txtazi.Text, txtmer.Text, "Plano", Color.Black, txtazilin.Text, txtmerlin.Text, Geral.TipoFalha)
+        Dados.Inserir(txtazi.Text, txtmer.Text, "P", Color.Black, txtazilin.Text, txtmerlin.Text, Geral.TipoFalha)
     End Sub
 
     ''' <summary>

@@ -426,9 +426,9 @@ Public Class Conversor
                 ReDim letras(0)
                 letras(0) = StrConv(GetChar(item.Text, 4), VbStrConv.Lowercase)
                 If letras(0) = "e" Or letras(0) = "w" Then
-                    resultado(0) = conv(1, 2, item.Text)(0)
+                    resultado(0) = conv(2, item.Text, 1)(0)
                 Else
-                    resultado(0) = conv(0, 2, item.Text)(0)
+                    resultado(0) = conv(2, item.Text, 0)(0)
                 End If
             Else
                 resultado(0) = item.Text
@@ -438,7 +438,7 @@ Public Class Conversor
             resultado = Split(resultado(0), "/")
             item2.Text = resultado(0)
             item2.SubItems.Add(resultado(1))
-            item2.SubItems.Add("Plano")
+            item2.SubItems.Add(Split(Geral.Strings(1), ";")(0))
             item2.SubItems.Add("255, 0, 0, 0")
             Dados.ListView1.Items.Add(item2)
         Next

@@ -273,6 +273,18 @@ Public Class Rotacao
         TextBox1.SelectionLength = TextBox1.Text.Length
     End Sub
 
+    Private Sub AdicionarOsDadosAoProjetoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdicionarOsDadosAoProjetoToolStripMenuItem.Click
+        For Each item In ListView2.SelectedItems
+            a = Split(item.Text, "/")
+            ' A plane was rotated as its pole (type 0): the pole is turned back into the plane.
+            If item.SubItems(1).Text = "0" Then
+                a(0) = (CInt(a(0)) + 180) Mod 360
+                a(1) = 90 - CInt(a(1))
+            End If
+            Dados.Inserir(a(0), a(1), Split(Geral.Strings(1), ";")(item.SubItems(1).Text), Color.Black)
+        Next
+    End Sub
+
     Private Sub TextBox1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.LostFocus
         If TextBox1.Text = "" Then
             TextBox1.Text = "N00E/00NE"

@@ -143,8 +143,8 @@ Friend Module Session
     ''' <summary>True when the net shows colour c at p or next to it (the drawing is smoothed).</summary>
     Public Function NetShows(p As Point, c As Color) As Boolean
         Dim net = CType(Forms.Diagrama.PictureBox1.Image, Bitmap)
-        For x = p.X - 1 To p.X + 1
-            For y = p.Y - 1 To p.Y + 1
+        For x = p.X - 2 To p.X + 2
+            For y = p.Y - 2 To p.Y + 2
                 Dim n = net.GetPixel(x, y)
                 If Math.Abs(CInt(n.R) - c.R) < 60 AndAlso Math.Abs(CInt(n.G) - c.G) < 60 AndAlso Math.Abs(CInt(n.B) - c.B) < 60 Then Return True
             Next

@@ -1,0 +1,186 @@
+Imports System.Text.RegularExpressions
+
+Public Class AnalysisTests
+
+    Private Shared Sub Open(ParamArray lines As String())
+        Expect(ChooseFile(WorkFile("analysis.txt", lines)))
+        Forms.Geral.mnuAbrir.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub NetDrawsPolesLineationsGreatCirclesAndReadsThePointer()
+        Session.Run(
+            Sub()
+                Open("090/60/P/255,255,0,0", "200/30/L/255,0,0,255")
+                With Forms.Geral
+                    .tbPolos.PerformClick()
+                    .tbLineacoes.PerformClick()
+                    Assert.True(NetShows(NetPoint(270, 30), Color.Red))
+                    Assert.True(NetShows(NetPoint(200, 30), Color.Blue))
+                    .tbApagar.PerformClick()
+                    Assert.False(NetShows(NetPoint(270, 30), Color.Red))
+                    .tbCiclogramas.PerformClick()
+                    Assert.True(NetShows(NetPoint(90, 60), Color.Red))
+                    Assert.True(NetShows(NetPoint(180, 0), Color.Red))
+                    Dim p = NetPoint(45, 60)
+                    Raise(Forms.Diagrama, "Picturebox1_MouseMove", New MouseEventArgs(MouseButtons.None, 0, p.X, p.Y, 0))
+                    Assert.Equal("Net - azimuth 45, dip 60", Forms.Diagrama.Text)
+                    .mnuTangente.PerformClick()
+                    Assert.True(.mnuTangente.Checked)
+                    .tbPolos.PerformClick()
+                    ' The tangent net puts the plane's dip at R·tan(dip)/tan(80) from the centre.
+                    Dim net = Forms.Diagrama.PictureBox1.Image
+                    Assert.True(NetShows(New Point(CInt(net.Width / 2 + 200 * Math.Tan(Math.PI / 3) / Math.Tan(80 * Math.PI / 180)), net.Height \ 2 + 10), Color.Red))
+                End With
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RoseDrawsPetalsInTheSectorsOfTheData()
+        Session.Run(
+            Sub()
+                Open("010/20/L", "015/30/L", "100/40/L")
+                Forms.Geral.tbRoseta.PerformClick()
+                With Forms.Roseta
+                    Assert.True(.Visible)
+                    .planos.Checked = False
+                    .lineamentos.Checked = True
+                    .itenstodos.Checked = True
+                    .roseta360.Checked = True
+                    .Button5.PerformClick()
+                End With
+                Dim centre = NetPoint(0, 90)
+                Dim at = Function(azimuth As Double, distance As Double) New Point(CInt(centre.X + distance * Math.Sin(azimuth * Math.PI / 180)), CInt(centre.Y - distance * Math.Cos(azimuth * Math.PI / 180)))
+                ' Two of three lineations in 10-20: 67% of the radius; one in 100-110: 33%.
+                Assert.True(NetShows(at(15, 120), Color.SkyBlue))
+                Assert.False(NetShows(at(15, 145), Color.SkyBlue))
+                Assert.True(NetShows(at(105, 55), Color.SkyBlue))
+                Assert.False(NetShows(at(105, 80), Color.SkyBlue))
+                Assert.False(NetShows(at(60, 30), Color.SkyBlue))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ContouringGivesTheHighestPercentageAndTheLegend()
+        Session.Run(
+            Sub()
+                Open("090/60/P", "090/60/P", "090/60/P", "270/30/P")
+                Forms.Geral.tbEstatistica.PerformClick()
+                With Forms.ControleEst
+                    .lineamentos.Checked = False
+                    .Button5.PerformClick()
+                    Assert.Equal("Each datum adds 25%." & vbNewLine & "Highest density: 75%.", .TextBox3.Text)
+                    Assert.NotNull(.PictureBox3.Image)
+                End With
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConverterTurnsQuadrantNotationIntoDipDirectionAndAddsIt()
+        Session.Run(
+            Sub()
+                Forms.Geral.mnuNovo.PerformClick()
+                Forms.Geral.mnuConversor.PerformClick()
+                With Forms.Conversor
+                    .TextBox1.Text = "120/20"
+                    .ListBox2.SelectedIndex = 0
+                    .Button2.PerformClick()
+                    .ListBox1.SelectedIndex = 1
+                    .Button1.PerformClick()
+                    Assert.Equal("N30E/20SE", .ListView2.Items(0).Text)
+                    Assert.Same(.ContextMenuStrip1, .ListView2.ContextMenuStrip)
+                    .ListView2.Items(0).Selected = True
+                    .AdicionarOsDadosAoProjetoToolStripMenuItem.PerformClick()
+                End With
+                Assert.Equal({"120/20/Plane/255, 0, 0, 0"}, Rows())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RotationTurnsReadingsAboutTheAxisAndAddsThem()
+        Session.Run(
+            Sub()
+                Forms.Geral.mnuNovo.PerformClick()
+                Forms.Geral.RotacionarToolStripMenuItem.PerformClick()
+                With Forms.Rotacao
+                    .TextBox1.Text = "000/10"
+                    .ListBox2.SelectedIndex = 1
+                    .Button2.PerformClick()
+                    .TextBox1.Text = "090/30"
+                    .ListBox2.SelectedIndex = 0
+                    .Button2.PerformClick()
+                    .TextBox3.Text = "000/90"
+                    .ListBox3.SelectedIndex = 1
+                    .TextBox2.Text = "90"
+                    .ListBox1.SelectedIndex = 0
+                    .Button1.PerformClick()
+                    Assert.Equal({"90/10", "0/60"}, .ListView2.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
+                    .ListView2.Items(0).Selected = True
+                    .ListView2.Items(1).Selected = True
+                    .AdicionarOsDadosAoProjetoToolStripMenuItem.PerformClick()
+                End With
+                Assert.Equal({"090/10/Lineation/255,0,0,0", "180/30/Plane/255,0,0,0"}, Rows())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BulkEntryInsertsGoodRowsAndMarksTheOthers()
+        Session.Run(
+            Sub()
+                Forms.Geral.mnuNovo.PerformClick()
+                Forms.Geral.tbInserir.PerformClick()
+                With Forms.InserirDados
+                    .txtDados.Text &= vbNewLine & "120/45 p" & vbNewLine & "030/20 l 255,0,0" & vbNewLine & "120/45 q" & vbNewLine & "1 2 3 4 5 6"
+                    Expect(Reply(DialogResult.OK))
+                    .Button1.PerformClick()
+                    Assert.Equal({"120/45/Plane/255,0,0,0", "030/20/Lineation/255,255,0,0"}, Rows())
+                    Assert.EndsWith("[?] 120/45 q" & vbNewLine & "[!] 1 2 3 4 5 6", .txtDados.Text)
+                    Assert.StartsWith("Some rows could not be read", Messages.Single())
+                End With
+            End Sub)
+    End Sub
+
+    Private Shared ReadOnly Faults As String() = {"090/60/090/60/N", "270/60/270/60/N", "080/55/080/55/N", "260/65/260/65/N", "100/58/100/58/N", "280/50/280/50/N"}
+
+    <Fact>
+    Public Sub ArthaudAndAngelierReportTheAxesAndDrawThem()
+        Session.Run(
+            Sub()
+                Forms.Geral.NovoArthaudEAngelierToolStripMenuItem.PerformClick()
+                Forms.Geral.MétDeArthaudEAngelierToolStripMenuItem.PerformClick()
+                With Forms.ArthAng
+                    For Each f In Faults
+                        Dim v = f.Split("/"c)
+                        .txtazi.Text = v(0) : .txtmer.Text = v(1) : .txtazilin.Text = v(2) : .txtmerlin.Text = v(3)
+                        .tsComboBox1.Text = "Normal"
+                        .tsButton1.PerformClick()
+                    Next
+                    Assert.Equal("090/60/Plane/255,0,0,0/090/60/N", Rows()(0))
+                    .btnArthaud.PerformClick()
+                    Dim normal = Regex.Match(.RichTextBox1.Text, "plane normal to t1: (\d+)/(\d+)")
+                    Assert.True(normal.Success, .RichTextBox1.Text)
+                    Assert.Contains("Attitudes read: 6" & vbNewLine & "Attitudes used: 6", .RichTextBox1.Text)
+                    Assert.Contains("t1: 0/0", .RichTextBox1.Text)
+                    Assert.True(NetShows(NetPoint(CDbl(normal.Groups(1).Value), CDbl(normal.Groups(2).Value)), .Label1.BackColor))
+                    .btnAngelier.PerformClick()
+                    Assert.Matches("t3: \d+/\d+", .RichTextBox1.Text)
+                    Forms.Geral.tbApagar.PerformClick()
+                    .Button4.PerformClick()
+                    Assert.True(NetShows(NetPoint(90, 60), Color.Black))
+                    Assert.True(NetShows(NetPoint(0, 0), Color.Black))
+                    Forms.Geral.tbApagar.PerformClick()
+                    .Button5.PerformClick()
+                    Assert.True(NetShows(NetPoint(270, 30), Color.Black))
+                    Dim before = .Label1.BackColor
+                    Expect(Sub(d)
+                               Dim swatch = d.Controls.Cast(Of Control)().Single(Function(c) c.GetType().Name = "BaseColorControl").Controls(0)
+                               swatch.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(swatch, {EventArgs.Empty})
+                               d.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                           End Sub)
+                    .cort1.PerformClick()
+                    Assert.NotEqual(before, .Label1.BackColor)
+                End With
+            End Sub)
+    End Sub
+
+End Class
