@@ -296,7 +296,7 @@ erro:   tratarerro(Err())
         End If
     End Sub
 
-    Private Sub mnuSalvarDiagrama_Click(sender As Object, e As EventArgs) Handles mnuEditarLayout.Click
+    Private Sub mnuSalvarDiagrama_Click(sender As Object, e As EventArgs) Handles mnuEditarLayout.Click, mnuSalvarDiagrama.Click
         LayoutDiagrama.Show()
         If LayoutDiagrama.WindowState = FormWindowState.Minimized Then
             LayoutDiagrama.WindowState = FormWindowState.Normal

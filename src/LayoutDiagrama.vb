@@ -143,7 +143,7 @@ Public Class LayoutDiagrama
             If pt.Tag = "legenda_estat" Then
                 gr.DrawImage(pt.controls.item(0).BackgroundImage, pt.Left + 3, pt.Top + 3, pt.Width - 6, pt.Height - 6)
             End If
-            If pt.Tag = "texto" Or pt.tag = "texto_arthang" Then
+            If pt.Tag = "texto" Or pt.tag = "texto_arthang" Or pt.tag = "texto_contagem" Then
                 ' The unreplaced text is kept in the inner control's Tag before substitution.
                 ' Returning to the editor and saving a hidden text box both read it back from
                 ' there.
@@ -154,13 +154,13 @@ Public Class LayoutDiagrama
                 pt.controls.item(0).Text = pt.controls.item(0).Text.Replace("{%ndados}", Dados.ListView1.Items.Count)
                 pt.controls.item(0).Text = pt.controls.item(0).Text.Replace("{%nome}", Geral.nome(0))
                 strformat = New StringFormat
-                If pt.controls.item(0).textalign = HorizontalAlignment.Left Then
+                If pt.controls.item(0).SelectionAlignment = HorizontalAlignment.Left Then
                     strformat.Alignment = StringAlignment.Near
                 End If
-                If pt.controls.item(0).textalign = HorizontalAlignment.Center Then
+                If pt.controls.item(0).SelectionAlignment = HorizontalAlignment.Center Then
                     strformat.Alignment = StringAlignment.Center
                 End If
-                If pt.controls.item(0).textalign = HorizontalAlignment.Right Then
+                If pt.controls.item(0).SelectionAlignment = HorizontalAlignment.Right Then
                     strformat.Alignment = StringAlignment.Far
                 End If
 
@@ -180,7 +180,7 @@ Public Class LayoutDiagrama
             If i.Tag = "diagrama" Then
                 i.visible = False
             End If
-            If i.Tag = "legenda" Then
+            If i.Tag = "legenda_estat" Then
                 i.visible = False
             End If
             If i.Tag = "texto" Then
@@ -362,7 +362,7 @@ Public Class LayoutDiagrama
                 i.visible = True
             End If
             'restaura o texto original dos objetos de texto antes de editar
-            If i.Tag = "texto" Or i.tag = "texto_arthang" Then
+            If i.Tag = "texto" Or i.tag = "texto_arthang" Or i.tag = "texto_contagem" Then
                 i.visible = True
                 i.controls.item(0).text = i.controls.item(0).tag
             End If
@@ -670,7 +670,7 @@ erro:
             gr.DrawImage(Diagrama.PictureBox1.Image, 0, 0)
             pt.controls.item(0).backgroundimage = bmp
             pt.controls.item(0).backgroundimagelayout = ImageLayout.Stretch
-        ElseIf pt.tag = "legenda" Then
+        ElseIf pt.tag = "legenda_estat" Then
             bmp = New Bitmap(ControleEst.PictureBox3.Image.Width, ControleEst.PictureBox3.Image.Height)
             gr = Graphics.FromImage(bmp)
             gr.DrawImage(ControleEst.PictureBox3.Image, 0, 0)
@@ -754,7 +754,7 @@ erro:
         txt = New RichTextBox
         txt.BackColor = Color.White
         txt.BorderStyle = System.Windows.Forms.BorderStyle.None
-        txt.Text = ArthAng.RichTextBox1.Text
+        txt.Text = ControleEst.TextBox3.Text
         txt.Tag = "texto_contagem"
         txt.Multiline = True
         txt.AcceptsTab = True

@@ -172,11 +172,7 @@ Public Class AnalysisTests
                     .Button5.PerformClick()
                     Assert.True(NetShows(NetPoint(270, 30), Color.Black))
                     Dim before = .Label1.BackColor
-                    Expect(Sub(d)
-                               Dim swatch = d.Controls.Cast(Of Control)().Single(Function(c) c.GetType().Name = "BaseColorControl").Controls(0)
-                               swatch.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(swatch, {EventArgs.Empty})
-                               d.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
-                           End Sub)
+                    Expect(PickColour())
                     .cort1.PerformClick()
                     Assert.NotEqual(before, .Label1.BackColor)
                 End With

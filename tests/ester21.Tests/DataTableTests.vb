@@ -25,7 +25,7 @@ Public Class DataTableTests
                     Dim opened = False
                     Expect(Sub(f)
                                opened = f.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Define Custom Colors >>")
-                               f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick()
+                               Press("Cancel")(f)
                            End Sub)
                     .txtcor.SelectedIndex = 4
                     Assert.True(opened)

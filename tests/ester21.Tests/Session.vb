@@ -121,6 +121,25 @@ Friend Module Session
                End Sub
     End Function
 
+    ''' <summary>Presses the dialog's button that shows text.</summary>
+    Public Function Press(text As String) As Action(Of Form)
+        Return Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text = text).PerformClick()
+    End Function
+
+    ''' <summary>Clicks a full colour of the colour dialog's base colours, then OK.</summary>
+    Public Function PickColour() As Action(Of Form)
+        Return Sub(d)
+                   Dim swatch = d.Controls.Cast(Of Control)().Single(Function(c) c.GetType().Name = "BaseColorControl").Controls.Cast(Of Control)().First(Function(c) CType(c.GetType().GetProperty("InternalColor").GetValue(c), Color).GetSaturation() = 1)
+                   swatch.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(swatch, {EventArgs.Empty})
+                   Press("OK")(d)
+               End Sub
+    End Function
+
+    ''' <summary>Raises a mouse event on a control, as the pointer over it would.</summary>
+    Public Sub Mouse(target As Control, handler As String, x As Integer, y As Integer, Optional button As MouseButtons = MouseButtons.None)
+        GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {New MouseEventArgs(button, 1, x, y, 0)})
+    End Sub
+
     ''' <summary>Calls a handler the form keeps private, as its control's event would.</summary>
     Public Sub Raise(target As Object, handler As String, e As EventArgs)
         target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {target, e})
