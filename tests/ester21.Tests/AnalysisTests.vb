@@ -2,16 +2,11 @@ Imports System.Text.RegularExpressions
 
 Public Class AnalysisTests
 
-    Private Shared Sub Open(ParamArray lines As String())
-        Expect(ChooseFile(WorkFile("analysis.txt", lines)))
-        Forms.Geral.mnuAbrir.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub NetDrawsPolesLineationsGreatCirclesAndReadsThePointer()
         Session.Run(
             Sub()
-                Open("090/60/P/255,255,0,0", "200/30/L/255,0,0,255")
+                OpenProject("090/60/P/255,255,0,0", "200/30/L/255,0,0,255")
                 With Forms.Geral
                     .tbPolos.PerformClick()
                     .tbLineacoes.PerformClick()
@@ -39,7 +34,7 @@ Public Class AnalysisTests
     Public Sub RoseDrawsPetalsInTheSectorsOfTheData()
         Session.Run(
             Sub()
-                Open("010/20/L", "015/30/L", "100/40/L")
+                OpenProject("010/20/L", "015/30/L", "100/40/L")
                 Forms.Geral.tbRoseta.PerformClick()
                 With Forms.Roseta
                     Assert.True(.Visible)
@@ -64,7 +59,7 @@ Public Class AnalysisTests
     Public Sub ContouringGivesTheHighestPercentageAndTheLegend()
         Session.Run(
             Sub()
-                Open("090/60/P", "090/60/P", "090/60/P", "270/30/P")
+                OpenProject("090/60/P", "090/60/P", "090/60/P", "270/30/P")
                 Forms.Geral.tbEstatistica.PerformClick()
                 With Forms.ControleEst
                     .lineamentos.Checked = False

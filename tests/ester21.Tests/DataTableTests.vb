@@ -35,11 +35,9 @@ Public Class DataTableTests
 
     <Fact>
     Public Sub TableDeletesCopiesPastesAndChangesRows()
-        Dim data = WorkFile("table.txt", "120/45/P", "200/60/P", "030/20/L")
         Session.Run(
             Sub()
-                Expect(ChooseFile(data))
-                Forms.Geral.mnuAbrir.PerformClick()
+                OpenProject("120/45/P", "200/60/P", "030/20/L")
                 Select_(0)
                 Raise(Forms.Dados, "ListView1_KeyDown", New KeyEventArgs(Keys.Delete))
                 Select_(0)
@@ -73,11 +71,9 @@ Public Class DataTableTests
 
     <Fact>
     Public Sub EnterAndDoubleClickDrawTheSelectedRows()
-        Dim data = WorkFile("draw.txt", "120/45/P/255,255,0,0", "030/20/L/255,0,0,255")
         Session.Run(
             Sub()
-                Expect(ChooseFile(data))
-                Forms.Geral.mnuAbrir.PerformClick()
+                OpenProject("120/45/P/255,255,0,0", "030/20/L/255,0,0,255")
                 Select_(0, 1)
                 Raise(Forms.Dados, "ListView1_DoubleClick", EventArgs.Empty)
                 Assert.True(NetShows(NetPoint(300, 45), Color.Red))

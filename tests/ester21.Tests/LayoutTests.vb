@@ -2,8 +2,7 @@ Public Class LayoutTests
 
     ''' <summary>A project with a drawn net and a contouring run, and the layout editor open from Tools > Save diagram.</summary>
     Private Shared Sub OpenLayout()
-        Expect(ChooseFile(WorkFile("layout.txt", "120/45/P/255,255,0,0", "030/20/L")))
-        Forms.Geral.mnuAbrir.PerformClick()
+        OpenProject("120/45/P/255,255,0,0", "030/20/L")
         Forms.Geral.tbPolos.PerformClick()
         Forms.Geral.tbEstatistica.PerformClick()
         Forms.ControleEst.Button5.PerformClick()

@@ -163,14 +163,12 @@ Public Class ProjectFileTests
 
     <Fact>
     Public Sub ExportedFilesReadBackThroughTheirImports()
-        Dim project = WorkFile("export.txt", "030/20/L", "120/45/L")
         Dim text = IOPath.Combine(Work, "export.csv")
         Dim dips = IOPath.Combine(Work, "export.dip")
         Dim stereonet = IOPath.Combine(Work, "export.net")
         Session.Run(
             Sub()
-                Expect(ChooseFile(project))
-                Forms.Geral.mnuAbrir.PerformClick()
+                OpenProject("030/20/L", "120/45/L")
                 Expect(ChooseFile(text))
                 Forms.Geral.mnuazimerv2.PerformClick()
                 Assert.Equal({"030,20", "120,45"}, File.ReadAllLines(text))

@@ -152,6 +152,12 @@ Friend Module Session
         Return p
     End Function
 
+    ''' <summary>Opens a "/" project file of these lines from File > Open.</summary>
+    Public Sub OpenProject(ParamArray lines As String())
+        Expect(ChooseFile(WorkFile("project.txt", lines)))
+        Forms.Geral.mnuAbrir.PerformClick()
+    End Sub
+
     ''' <summary>Where the net (radius 200) puts a point of an azimuth/plunge on the lower hemisphere.</summary>
     Public Function NetPoint(azimuth As Double, plunge As Double) As Point
         Dim net = Forms.Diagrama.PictureBox1.Image
