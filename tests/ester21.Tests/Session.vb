@@ -1,13 +1,10 @@
-
-
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' Runs the program's own start (My.Application: the Startup event, then Geral as the main form)
 ''' on a thread of its own, against a temporary application-data folder that holds the shipped
 ''' language files, and answers its modal dialogs the way a user would.
 ''' </summary>
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 Friend Module Session
 
     Public ReadOnly AppData As String = IOPath.Combine(IOPath.GetTempPath(), "ester21-tests-" & Guid.NewGuid().ToString("N"))
