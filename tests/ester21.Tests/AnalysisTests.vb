@@ -137,19 +137,37 @@ Public Class AnalysisTests
 
     Private Shared ReadOnly Faults As String() = {"090/60/090/60/N", "270/60/270/60/N", "080/55/080/55/N", "260/65/260/65/N", "100/58/100/58/N", "280/50/280/50/N"}
 
+    ''' <summary>A new A&amp;A project, its window opened from the Tools menu, and faults typed into its tool bar.</summary>
+    Private Shared Sub EnterFaults(faultLines As IEnumerable(Of String))
+        Forms.Geral.NovoArthaudEAngelierToolStripMenuItem.PerformClick()
+        Forms.Geral.MétDeArthaudEAngelierToolStripMenuItem.PerformClick()
+        With Forms.ArthAng
+            For Each f In faultLines
+                Dim v = f.Split("/"c)
+                .txtazi.Text = v(0) : .txtmer.Text = v(1) : .txtazilin.Text = v(2) : .txtmerlin.Text = v(3)
+                .tsComboBox1.Text = "Normal"
+                .tsButton1.PerformClick()
+            Next
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub ArthaudWithFewerThanThreeAttitudesOnlyNotesIt()
+        Session.Run(
+            Sub()
+                EnterFaults(Faults.Take(2))
+                Forms.ArthAng.btnArthaud.PerformClick()
+                Assert.Contains("Fewer than three attitudes: nothing was computed.", Forms.ArthAng.RichTextBox1.Text)
+                Assert.DoesNotMatch("t1: \d", Forms.ArthAng.RichTextBox1.Text)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub ArthaudAndAngelierReportTheAxesAndDrawThem()
         Session.Run(
             Sub()
-                Forms.Geral.NovoArthaudEAngelierToolStripMenuItem.PerformClick()
-                Forms.Geral.MétDeArthaudEAngelierToolStripMenuItem.PerformClick()
+                EnterFaults(Faults)
                 With Forms.ArthAng
-                    For Each f In Faults
-                        Dim v = f.Split("/"c)
-                        .txtazi.Text = v(0) : .txtmer.Text = v(1) : .txtazilin.Text = v(2) : .txtmerlin.Text = v(3)
-                        .tsComboBox1.Text = "Normal"
-                        .tsButton1.PerformClick()
-                    Next
                     Assert.Equal("090/60/Plane/255,0,0,0/090/60/N", Rows()(0))
                     .btnArthaud.PerformClick()
                     Dim normal = Regex.Match(.RichTextBox1.Text, "plane normal to t1: (\d+)/(\d+)")

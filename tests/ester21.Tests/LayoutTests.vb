@@ -74,6 +74,19 @@ Public Class LayoutTests
     End Sub
 
     <Fact>
+    Public Sub LoadingADamagedLayoutSaysSo()
+        Dim damaged = WorkFile("damaged.lay", "not a layout")
+        Session.Run(
+            Sub()
+                OpenLayout()
+                Expect(ChooseFile(damaged))
+                Expect(Reply(DialogResult.OK))
+                Forms.LayoutDiagrama.tsCarregarLayout.PerformClick()
+                Assert.Equal("The layout could not be loaded." & vbCrLf & "The file may be damaged.", Messages.Single())
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub MouseMovesByTheCornerResizesByTheEdgesAndCtrlKeepsTheProportion()
         Session.Run(
             Sub()

@@ -162,6 +162,19 @@ Public Class ProjectFileTests
     End Sub
 
     <Fact>
+    Public Sub ImportOfAnUnknownStereonetFormatSaysSoAndAddsNoRow()
+        Dim data = WorkFile("unknown.txt", "XY", "30" & vbTab & "40")
+        Session.Run(
+            Sub()
+                Expect(ChooseFile(data))
+                Expect(Reply(DialogResult.OK))
+                Forms.Geral.DadosDoStereonetToolStripMenuItem.PerformClick()
+                Assert.Empty(Rows())
+                Assert.Equal("Unknown Stereonet file format.", Messages.Single())
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ExportedFilesReadBackThroughTheirImports()
         Dim text = IOPath.Combine(Work, "export.csv")
         Dim dips = IOPath.Combine(Work, "export.dip")
