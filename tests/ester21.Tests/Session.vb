@@ -65,7 +65,7 @@ Friend Module Session
             End Sub)
         t.SetApartmentState(Threading.ApartmentState.STA)
         t.Start()
-        If Not t.Join(TimeSpan.FromMinutes(3)) Then
+        If Not t.Join(TimeSpan.FromMinutes(1)) Then
             t.Abort()
             Throw New TimeoutException("the program did not close")
         End If
@@ -95,7 +95,18 @@ Friend Module Session
             dialog.DialogResult = DialogResult.Cancel
             Return
         End If
-        Answers.Dequeue()(dialog)
+        ' A file dialog's thumbnail thread holds its lock while it waits on this thread, and the dialog's
+        ' Open button takes that lock (Mono's MWFFileView): answer only while the lock is free, and hold it.
+        Dim view = dialog.Controls.Cast(Of Control)().FirstOrDefault(Function(c) c.GetType().Name = "MWFFileView")
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim creator = If(view Is Nothing, Nothing, view.GetType().GetField("thumbCreator", flags).GetValue(view))
+        Dim thumbnails = If(creator Is Nothing, New Object(), creator.GetType().GetField("lockobject", flags).GetValue(creator))
+        If Not Threading.Monitor.TryEnter(thumbnails) Then Return
+        Try
+            Answers.Dequeue()(dialog)
+        Finally
+            Threading.Monitor.Exit(thumbnails)
+        End Try
     End Sub
 
     ''' <summary>The text of a message box, or Nothing for another dialog.</summary>
