@@ -247,7 +247,7 @@ erro:   tratarerro(Err())
             msg = MsgBox(Strings(24), MsgBoxStyle.YesNoCancel, "Ester  2.1")
             ' Cancel keeps the program running. End stops the process at once.
             If msg = MsgBoxResult.Yes Or msg = MsgBoxResult.No Then
-                SalvarArquivo(Salvardlg.FileName, is_ArthAng)
+                If msg = MsgBoxResult.Yes Then SalvarArquivo(Salvardlg.FileName, is_ArthAng)
                 Salvardlg.FileName = ""
                 End
             End If
@@ -260,7 +260,7 @@ erro:   tratarerro(Err())
         If Salvardlg.FileName <> "" Then
             msg = MsgBox(Strings(24), MsgBoxStyle.YesNoCancel, "Ester  2.1")
             If msg = MsgBoxResult.Yes Or msg = MsgBoxResult.No Then
-                SalvarArquivo(Salvardlg.FileName, is_ArthAng)
+                If msg = MsgBoxResult.Yes Then SalvarArquivo(Salvardlg.FileName, is_ArthAng)
                 Salvardlg.FileName = ""
             ElseIf msg = MsgBoxResult.Cancel Then
                 Exit Sub

@@ -40,6 +40,13 @@ Public Class ProjectFileTests
                 Assert.Equal("Ester 2.1", Forms.Geral.Text)
                 Assert.False(Forms.Dados.Visible)
                 Assert.False(Forms.Geral.mnuSalvar.Enabled)
+                Assert.Equal(3, File.ReadAllLines(rocks).Length)
+                ' No closes without writing the file.
+                Expect(ChooseFile(rocks))
+                Forms.Geral.tbAbrir.PerformClick()
+                Forms.Dados.ListView1.Items.RemoveAt(0)
+                Expect(Reply(DialogResult.No))
+                Forms.Geral.mnuFechar.PerformClick()
             End Sub)
         Assert.Equal(3, File.ReadAllLines(rocks).Length)
     End Sub
