@@ -499,7 +499,7 @@ Er:
             'Caso a resposta seja SIM ou não, feche o projeto.
             If msg = MsgBoxResult.Yes Or msg = MsgBoxResult.No Then
                 If msg = MsgBoxResult.Yes Then SalvarArquivo(Salvardlg.FileName, is_ArthAng)
-                ' The save name is cleared before Application.Exit, so any further Closing for
+                ' The save name is cleared, so any further Closing for
                 ' this form goes through the branch without a prompt.
                 Salvardlg.FileName = ""
                 ' Closing the main window ends the program. Application.Exit here made Mono raise
