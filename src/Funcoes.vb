@@ -375,7 +375,8 @@ Err:
             End If
             arq.writeline("AD")
             For i = 0 To planosazi.Length - 1
-                arq.writeline(planosazi(i) & vbTab & planosmer(i))
+                ' The AD import reads the strike (dip direction - 90) and adds 90.
+                arq.writeline((planosazi(i) + 270) Mod 360 & vbTab & planosmer(i))
             Next
             arq.close()
         End If
@@ -478,6 +479,7 @@ err2:
             Geral.ToolStripProgressBar1.Maximum = Dados.ListView1.Items.Count
             Geral.ToolStripProgressBar1.Value = 0
             For Each item In Dados.ListView1.Items
+                If item.SubItems.Item(2).Text <> Split(Geral.Strings(1), ";")(0) Then Continue For
                 Geral.ToolStripProgressBar1.Value += 1
                 i += 1
                 If i < 10 Then
@@ -542,6 +544,7 @@ err2:
             Geral.ToolStripProgressBar1.Maximum = Dados.ListView1.Items.Count
             Geral.ToolStripProgressBar1.Value = 0
             For Each item In Dados.ListView1.Items
+                If item.SubItems.Item(2).Text <> Split(Geral.Strings(1), ";")(1) Then Continue For
                 Geral.ToolStripProgressBar1.Value += 1
                 i += 1
                 If i < 10 Then
@@ -595,7 +598,8 @@ err2:
                 If Geral.is_ArthAng = False Then
                     arq.Write(itm.Text & "/" & itm.SubItems(1).Text & "/" & tipo & "/" & itm.SubItems(3).ForeColor.A & "," & itm.SubItems(3).ForeColor.R & "," & itm.SubItems(3).ForeColor.G & "," & itm.SubItems(3).ForeColor.B & vbNewLine)
                 Else
-                    arq.Write(itm.Text & "/" & itm.SubItems(1).Text & "/" & tipo & "/" & itm.SubItems(3).ForeColor.A & "," & itm.SubItems(3).ForeColor.R & "," & itm.SubItems(3).ForeColor.G & "," & itm.SubItems(3).ForeColor.B & "/" & itm.SubItems(4).Text & "/" & itm.SubItems(5).Text & "/" & itm.SubItems(6).Text & vbNewLine)
+                    ' An A&A line is azimuth/dip/lineation azimuth/lineation dip/sense/colour, as abrirprojeto reads it.
+                    arq.Write(itm.Text & "/" & itm.SubItems(1).Text & "/" & itm.SubItems(4).Text & "/" & itm.SubItems(5).Text & "/" & itm.SubItems(6).Text & "/" & itm.SubItems(3).ForeColor.A & "," & itm.SubItems(3).ForeColor.R & "," & itm.SubItems(3).ForeColor.G & "," & itm.SubItems(3).ForeColor.B & vbNewLine)
                 End If
                 Geral.ToolStripProgressBar1.Value = i
             Next
@@ -604,7 +608,7 @@ err2:
         arq.close()
         'Registrar Arquivos Recentes
         With Geral
-            .a = Split(NomeArquivo, "\")
+            .a = Split(NomeArquivo, System.IO.Path.DirectorySeparatorChar)
             .a = Split(.a(.a.Length - 1), ".")
             .AdicionarRecente(.a(0), NomeArquivo, "/")
         End With

@@ -20,7 +20,8 @@ Partial Public Class Geral
         On Error GoTo erro
         Dim i As Integer
         If endcompleto = "" Then
-            Abrirdlg.ShowDialog()
+            ' A cancelled dialog reads nothing and leaves the table as it was.
+            If Abrirdlg.ShowDialog() <> DialogResult.OK Then Exit Function
             Dados.ListView1.Items.Clear()
             Dados.ListView1.Enabled = False
             Salvardlg.FileName = Abrirdlg.FileName
@@ -38,6 +39,10 @@ Partial Public Class Geral
             Abrirdlg.FileName = endcompleto
             Salvardlg.FileName = endcompleto
             nome = Split(Abrirdlg.SafeFileName, ".")
+            aux = ""
+            ' A recent slot sets the mode and the columns that its project was kept in.
+            Me.is_ArthAng = is_ArthAng
+            ativar_arthang(is_ArthAng)
             If nome.Length >= 2 Then
                 For i = 0 To nome.Length() - 2
                     aux = aux & nome(i)
@@ -45,7 +50,6 @@ Partial Public Class Geral
             Else : aux = nome(0)
             End If
         End If
-        ' A cancelled dialog leaves FileName empty, so nothing is read.
         If Abrirdlg.FileName = "" Then Exit Function
         arq = New StreamReader(Abrirdlg.FileName, True)
         If Not arq.EndofStream Then
@@ -188,8 +192,8 @@ erro:   FileClose(1)
         Next
         aux.Item(0).Text = nomearquivo
         aux.Item(0).ToolTipText = enderecoarquivo
-        ' The tag stores the separator, so reopening from the menu splits lines the same way.
-        aux.Item(0).Tag = New Object() {Separador, False}
+        ' The tag stores the separator and the A&A mode, so reopening from the menu reads lines the same way.
+        aux.Item(0).Tag = New Object() {Separador, is_ArthAng}
         aux.Item(0).ForeColor = Color.Black
     End Function
 
@@ -203,7 +207,7 @@ erro:   FileClose(1)
         If Salvardlg.FileName <> "" Then
             SalvarArquivo(Salvardlg.FileName, is_ArthAng)
             Abrirdlg.FileName = Salvardlg.FileName
-            a = Split(Salvardlg.FileName, "\")
+            a = Split(Salvardlg.FileName, System.IO.Path.DirectorySeparatorChar)
             b = Split(a(a.Length - 1), ".")
             Me.Text = "Ester 2.1 - " & b(0)
             If nome(0) IsNot Nothing Then
@@ -236,6 +240,9 @@ erro:   tratarerro(Err())
         Dados.ListView1.Items.Clear()
         Dados.Text = Strings(3)
         Me.Text = Strings(4)
+        ' A new project has no file yet: Save asks for one.
+        Abrirdlg.FileName = ""
+        Salvardlg.FileName = ""
         is_ArthAng = False
         ativar_arthang(is_ArthAng)
         MétDeArthaudEAngelierToolStripMenuItem.Enabled = False
@@ -279,13 +286,9 @@ erro:   tratarerro(Err())
         ArthAng.Visible = False
         ativarbotoes(False)
         Dados.ListView1.Items.Clear()
-        Try
-            ' Columns are removed highest index first so the indices stay valid. The Catch ignores
-            ' tables that never had these extra columns.
-            Dados.ListView1.Columns.RemoveAt(6)
-            Dados.ListView1.Columns.RemoveAt(5)
-            Dados.ListView1.Columns.RemoveAt(4)
-        Catch : End Try
+        ' Closing leaves plain mode and its four columns.
+        is_ArthAng = False
+        ativar_arthang(is_ArthAng)
         Me.Text = "Ester 2.1"
     End Sub
 

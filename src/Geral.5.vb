@@ -210,13 +210,16 @@ Partial Public Class Geral
     'Função Importar dados com um parâmetro opcional que vale falso caso não atribuído
     Public Sub Importar_dados(ByVal Tipo As String, ByVal Separador As String, Optional ByVal ArthAng As Boolean = False)
         ' A failure anywhere below jumps to Er, which closes file 1 and reports the error. That
-        ' covers a cancelled dialog (empty file name), a line with too few fields and non-numeric
-        ' text.
+        ' covers a line with too few fields and non-numeric text.
         On Error GoTo Er
-        antes = New Object(0) {}
+        antes = New Object(1) {}
         antes(0) = Abrirdlg.Filter
+        antes(1) = Abrirdlg.FileName
         Abrirdlg.Filter = Strings(27)
+        ' The name is cleared first, so a cancelled dialog imports nothing; it is restored below.
+        Abrirdlg.FileName = ""
         Abrirdlg.ShowDialog()
+        If Abrirdlg.FileName = "" Then GoTo Fim
         FileOpen(1, Abrirdlg.FileName, OpenMode.Input)
         ' An unchanged title means no project is open, so the windows are set up once. Any later
         ' import appends to the current list instead of clearing it.
@@ -260,7 +263,8 @@ Partial Public Class Geral
                 Dados.Inserir(Azimute, Mergulho, Tipo, corb, valores(2), valores(3), valores(4))
             End If
         End While
-        Abrirdlg.Filter = antes(0)
+Fim:    Abrirdlg.Filter = antes(0)
+        Abrirdlg.FileName = antes(1)
         ' File number 1 is fixed, so it must be closed on both exits or the next import cannot
         ' open it.
         FileClose(1)
@@ -275,7 +279,13 @@ Er:     FileClose(1)
         Dados.Visible = True
         Diagrama.Visible = True
         antes(0) = Salvardlg.FileName
+        ' The name is cleared first, so a cancelled dialog writes nothing.
+        Salvardlg.FileName = ""
         Salvardlg.ShowDialog()
+        If Salvardlg.FileName = "" Then
+            Salvardlg.FileName = antes(0)
+            Exit Sub
+        End If
 
         ' The writer is created before the list is checked, so exporting an empty list still
         ' leaves an empty file, closed at Er.
@@ -372,6 +382,8 @@ Er:
         ' With this title the imports no longer take the "Ester 2.1" branch, so their data is
         ' added to the new Arthaud-Angelier list.
         Me.Text = Strings(4) & " - " & "Arthaud & Angelier"
+        Abrirdlg.FileName = ""
+        Salvardlg.FileName = ""
 
         is_ArthAng = True
         ativar_arthang(is_ArthAng)
@@ -381,11 +393,13 @@ Er:
     Function ativar_arthang(ByVal opcao As Boolean)
         'Ativar ou não dos dados qualitativos
         If opcao = True Then
-            ' Strings(28) holds the three column headers separated by ";". Calling with True twice
-            ' adds the columns twice.
-            Dados.ListView1.Columns.Add(Strings(28).Split(";")(0))
-            Dados.ListView1.Columns.Add(Strings(28).Split(";")(1))
-            Dados.ListView1.Columns.Add(Strings(28).Split(";")(2))
+            ' Strings(28) holds the three column headers separated by ";". A table that has them
+            ' already keeps them.
+            If Dados.ListView1.Columns.Count < 7 Then
+                Dados.ListView1.Columns.Add(Strings(28).Split(";")(0))
+                Dados.ListView1.Columns.Add(Strings(28).Split(";")(1))
+                Dados.ListView1.Columns.Add(Strings(28).Split(";")(2))
+            End If
         Else
             ' Remove the three columns added above.
             Try

@@ -206,4 +206,92 @@ Public Class ProjectFileTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SavedFaultsReopenAndNewOrCancelLeavesTheFilesAlone()
+        Dim faults = WorkFile("faults.txt", "120/45/030/20/N/255,255,0,0")
+        Dim dotted = IOPath.Combine(Work, "v1.0")
+        Directory.CreateDirectory(dotted)
+        Dim saved = IOPath.Combine(dotted, "faults_saved.txt")
+        Session.Run(
+            Sub()
+                Expect(ChooseFile(faults))
+                Forms.Geral.mnuAbrirArthAng.PerformClick()
+                Expect(ChooseFile(saved))
+                Forms.Geral.mnuSalvarcomo.PerformClick()
+                Assert.Equal("Ester 2.1 - faults_saved", Forms.Geral.Text)
+                Assert.Equal("faults_saved", Forms.Geral.mnuRecente0.Text)
+                Expect(ChooseFile(saved))
+                Forms.Geral.mnuAbrirArthAng.PerformClick()
+                Assert.Equal({"120/45/Plane/255,255,0,0/030/20/N"}, Rows())
+                ' A cancelled Open leaves the table as it was.
+                Forms.Dados.ListView1.Items.Clear()
+                Expect(Press("Cancel"))
+                Forms.Geral.mnuAbrirArthAng.PerformClick()
+                Assert.Empty(Rows())
+                ' A new project has no file: Save asks for one.
+                Forms.Geral.mnuNovo.PerformClick()
+                Forms.Geral.txtazi.Text = "10"
+                Forms.Geral.txtmergulho.Text = "20"
+                Forms.Geral.mnuinserir.PerformClick()
+                Expect(Press("Cancel"))
+                Forms.Geral.mnuSalvar.PerformClick()
+            End Sub)
+        Assert.Equal({"120/45/030/20/N/255,255,0,0"}, File.ReadAllLines(saved))
+    End Sub
+
+    <Fact>
+    Public Sub RecentFaultsReopenInTheirModeAndClosingLeavesIt()
+        Dim faults = WorkFile("faultsb.txt", "120/45/030/20/N/255,0,0,0")
+        Dim plain = WorkFile("plain.txt", "200/60/P")
+        Dim data = WorkFile("after.csv", "120,45")
+        Session.Run(
+            Sub()
+                Expect(ChooseFile(faults))
+                Forms.Geral.mnuAbrirArthAng.PerformClick()
+                Expect(ChooseFile(plain))
+                Forms.Geral.mnuAbrir.PerformClick()
+                Forms.Geral.MnuRecente1.PerformClick()
+                Assert.Equal("Ester 2.1 - faultsb - Arthaud & Angelier", Forms.Geral.Text)
+                Assert.Equal({"120/45/Plane/255,0,0,0/030/20/N"}, Rows())
+                Forms.Geral.NovoArthaudEAngelierToolStripMenuItem.PerformClick()
+                Assert.Equal(7, Forms.Dados.ListView1.Columns.Count)
+                Forms.Geral.mnuFechar.PerformClick()
+                Expect(ChooseFile(data))
+                Forms.Geral.ComoPlanosToolStripMenuItem.PerformClick()
+                Assert.Equal({"120/45/Plane/255,0,0,0"}, Rows())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExportsKeepEachKindApartAndCancelsChangeNothing()
+        Dim project = WorkFile("mixed.txt", "120/45/P", "200/30/P", "045/60/P", "030/20/L", "310/15/L")
+        Dim dips = IOPath.Combine(Work, "mixed.dip")
+        Dim stereonet = IOPath.Combine(Work, "mixed.net")
+        Session.Run(
+            Sub()
+                Expect(ChooseFile(project))
+                Forms.Geral.mnuAbrir.PerformClick()
+                Expect(ChooseFile(dips))
+                Expect(Reply(DialogResult.OK))
+                Forms.Geral.DadosDoRocsoftwareDipsToolStripMenuItem1.PerformClick()
+                Dim dataRows = Function(f As String) File.ReadAllLines(IOPath.Combine(Work, f)).Count(Function(l) Text.RegularExpressions.Regex.IsMatch(l, "^ +\d+ +\d+ +\d+$"))
+                Assert.Equal(3, dataRows("mixed - Planos.dip"))
+                Assert.Equal(2, dataRows("mixed - Lineamentos.dip"))
+                Expect(ChooseFile(stereonet))
+                Expect(Reply(DialogResult.OK))
+                Forms.Geral.DadosDoStereonetToolStripMenuItem1.PerformClick()
+                Forms.Dados.ListView1.Items.Clear()
+                Expect(ChooseFile(IOPath.Combine(Work, "mixed - Planos.net")))
+                Expect(Reply(DialogResult.OK))
+                Forms.Geral.DadosDoStereonetToolStripMenuItem.PerformClick()
+                Assert.Equal({"120/45", "200/30", "45/60"}, Rows().Select(Function(r) r.Split("/"c)(0) & "/" & r.Split("/"c)(1)).ToArray())
+                Expect(Press("Cancel"))
+                Forms.Geral.ComoPlanosToolStripMenuItem.PerformClick()
+                Assert.Equal(3, Rows().Length)
+                Expect(Press("Cancel"))
+                Forms.Geral.mnuazimerv2.PerformClick()
+            End Sub)
+        Assert.Equal(5, File.ReadAllLines(project).Length)
+    End Sub
+
 End Class
