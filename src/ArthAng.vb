@@ -59,10 +59,24 @@ Public Class ArthAng
 
 #Region "Formulário"
 
+    ''' <summary>
+    ''' Closing by the user only hides the form, so the same instance, with its language and its
+    ''' place in the main window, is kept for reuse.
+    ''' </summary>
+    Private Sub ArthAng_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Visible = False
+            e.Cancel = True
+        Else
+            Me.Close()
+        End If
+    End Sub
+
     Public Sub ArthAng_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Separa as Falhas e insere as falhas na ComboBox.
         falhas = Split(Strings(9), ";", , CompareMethod.Binary)
         With tsComboBox1
+            .Items.Clear()
             .Items.AddRange(falhas)
         End With
 

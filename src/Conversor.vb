@@ -374,10 +374,26 @@ Public Class Conversor
     End Function
 
 
+    ''' <summary>
+    ''' Closing by the user only hides the form, so the same instance, with its language and its
+    ''' place in the main window, is kept for reuse.
+    ''' </summary>
+    Private Sub Conversor_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Visible = False
+            e.Cancel = True
+        Else
+            Me.Close()
+        End If
+    End Sub
+
     Public Sub Conversor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Strings must hold at least three elements before the form loads. Elements 1 and 2 are
         ' ";"-separated lists for the type and target-notation boxes, and their order defines the
-        ' index values conv relies on.
+        ' index values conv relies on. The lists are cleared first, as Load runs again when the form
+        ' first shows.
+        ListBox2.Items.Clear()
+        ListBox1.Items.Clear()
         For Each X As String In Strings(1).Split(";")
             ListBox2.Items.Add(X)
         Next

@@ -44,11 +44,11 @@ Public Class Dados
     End Sub
     Private Sub txtCor2_Gotfocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCor2.GotFocus
         Me.txtCor2.ForeColor = Color.Black
-        Me.txtCor2.Text = ""
+        Me.txtCor2.SelectedIndex = -1
     End Sub
     Private Sub txtTipo2_Gotfocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTipo2.GotFocus
         Me.txtTipo2.ForeColor = Color.Black
-        Me.txtTipo2.Text = ""
+        Me.txtTipo2.SelectedIndex = -1
     End Sub
     Private Sub txtTipo2_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTipo2.LostFocus
         If Me.txtTipo2.Text = "" Then
@@ -111,8 +111,9 @@ Public Class Dados
         End If
     End Sub
     ''' <summary>
-    ''' clipb holds references to the selected items, not copies. They are cloned on paste, because
-    ''' a ListViewItem already in a list cannot be added a second time.
+    ''' clipb holds references to the selected items, not copies. New items are made from them on
+    ''' paste, because a ListViewItem already in a list cannot be added a second time (Mono's Clone
+    ''' leaves the copy's columns with the original, so they show empty).
     ''' </summary>
     Dim clipb() As ListViewItem
     Dim count As Integer
@@ -133,7 +134,9 @@ Public Class Dados
         ElseIf (e.Control) And (e.KeyCode = Keys.V) Then
             If count > 0 Then
                 For i = 0 To count - 1
-                    ListView1.Items.Add(clipb(i).Clone)
+                    Dim copia As New ListViewItem(clipb(i).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text).ToArray())
+                    copia.SubItems(3).ForeColor = clipb(i).SubItems(3).ForeColor
+                    ListView1.Items.Add(copia)
                 Next
                 ' The internal copy is used once. A second Ctrl+V pastes text from the system
                 ' clipboard.
@@ -203,15 +206,15 @@ Public Class Dados
     End Sub
     ''' <summary>
     ''' Applies the edit fields to every selected item. Azimuth and dip are written only when they
-    ''' differ from the first selected item's value and from the bare column title. So a field left
-    ''' showing the first item's value changes no item.
+    ''' differ from the first selected item's value, from the bare column title and from the
+    ''' placeholder. So a field left showing the first item's value changes no item.
     ''' </summary>
     Private Sub AlterarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AlterarToolStripMenuItem.Click
         For i = 0 To Me.ListView1.SelectedItems.Count - 1
-            If (Me.txtAzi2.Text <> Me.Azim.Text + " = " + Me.ListView1.SelectedItems(0).Text) And (Me.txtAzi2.Text <> Me.Azim.Text) Then
+            If (Me.txtAzi2.Text <> Me.Azim.Text + " = " + Me.ListView1.SelectedItems(0).Text) And (Me.txtAzi2.Text <> Me.Azim.Text) And (Me.txtAzi2.Text <> Me.Azim.Text + " = 000") Then
                 Me.ListView1.SelectedItems(i).Text = Me.txtAzi2.Text
             End If
-            If (Me.txtMer2.Text <> Me.Merg.Text + " = " + Me.ListView1.SelectedItems(0).SubItems(1).Text) And (Me.txtMer2.Text <> Me.Merg.Text) Then
+            If (Me.txtMer2.Text <> Me.Merg.Text + " = " + Me.ListView1.SelectedItems(0).SubItems(1).Text) And (Me.txtMer2.Text <> Me.Merg.Text) And (Me.txtMer2.Text <> Me.Merg.Text + " = 00") Then
                 Me.ListView1.SelectedItems(i).SubItems(1).Text = Me.txtMer2.Text
             End If
             If Me.txtTipo2.Text <> "" Then
@@ -252,7 +255,7 @@ Public Class Dados
                 ElseIf (Me.txtCor2.Text = Split(strings(2), ";")(3)) And (Me.txtCor2.Tag = "") Then
                     Me.corb = Color.SkyBlue
                 Else
-                    Me.corb = Color.FromName(Me.txtCor2.Tag)
+                    Me.corb = ColorTranslator.FromHtml(Me.txtCor2.Tag)
                     Me.txtCor2.Tag = ""
                 End If
 defcor:
@@ -267,9 +270,9 @@ defcor:
         Me.txtAzi2.ForeColor = Color.Silver
         Me.txtMer2.Text = Me.Merg.Text + " = 00"
         Me.txtMer2.ForeColor = Color.Silver
-        Me.txtTipo2.Text = ""
+        Me.txtTipo2.SelectedIndex = -1
         Me.txtTipo2.ForeColor = Color.Silver
-        Me.txtCor2.Text = ""
+        Me.txtCor2.SelectedIndex = -1
         Me.txtCor2.ForeColor = Color.Silver
         If Geral.is_ArthAng Then
             Me.txtAzilin2.Text = Me.ListView1.Columns(4).Text + " = 000"
@@ -400,13 +403,13 @@ defcor:
         Next
     End Sub
     Private Sub txtCor2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCor2.SelectedIndexChanged
-        ' Index 5 of the colour list opens the colour dialog. The dialog colour is first reset to
-        ' the empty Color, so a cancel or no choice leaves Tag untouched.
-        If Me.txtCor2.SelectedIndex = 5 Then
+        ' Index 4 of the colour list, as in the tool bar's, opens the colour dialog. The dialog colour
+        ' is first reset to the empty Color, so a cancel or no choice leaves Tag untouched.
+        If Me.txtCor2.SelectedIndex = 4 Then
             Geral.ColorDialog1.Color = New System.Drawing.Color()
             Geral.ColorDialog1.ShowDialog()
             If Geral.ColorDialog1.Color <> New System.Drawing.Color Then
-                txtCor2.Tag = Geral.ColorDialog1.Color.Name
+                txtCor2.Tag = ColorTranslator.ToHtml(Geral.ColorDialog1.Color)
             End If
         End If
     End Sub

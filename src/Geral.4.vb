@@ -192,9 +192,9 @@ L0:
         ElseIf txtcor.Text = Split(Strings(2), ";")(3) And txtcor.Tag = "" Then
             corb = Color.SkyBlue
         Else
-            ' Tag is cleared once it has been read, so a named colour applies to this one
+            ' Tag is cleared once it has been read, so a chosen colour applies to this one
             ' insertion only.
-            corb = Color.FromName(txtcor.Tag)
+            corb = ColorTranslator.FromHtml(txtcor.Tag)
             txtcor.Tag = ""
         End If
         Dados.Inserir(txtazi.Text, txtmergulho.Text, txttipo.Text, corb, "361", "91", Nothing)

@@ -51,14 +51,14 @@ Partial Public Class Geral
 #End Region
 
     Private Sub txtcor_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtcor.SelectedIndexChanged
-        ' Index 4 is the entry that opens the colour dialog. Tag gets Color.Name, which is a known
-        ' name such as "Red" or an ARGB hex string for other colours.
+        ' Index 4 is the entry that opens the colour dialog. Tag gets the colour as HTML text, a
+        ' known name such as "Red" or "#RRGGBB" for other colours.
         If txtcor.SelectedIndex = 4 Then
             'Abre a caixa de diálogo com as cores locais
             ColorDialog1.Color = Nothing
             ColorDialog1.ShowDialog()
             If ColorDialog1.Color <> Nothing Then
-                txtcor.Tag = ColorDialog1.Color.Name
+                txtcor.Tag = ColorTranslator.ToHtml(ColorDialog1.Color)
             End If
         End If
     End Sub

@@ -5,15 +5,31 @@ Public Class InserirDados
 
     Public Strings() As String
 
+    ''' <summary>
+    ''' Closing by the user only hides the form, so the same instance, with its language and its
+    ''' place in the main window, is kept for reuse.
+    ''' </summary>
+    Private Sub InserirDados_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Visible = False
+            e.Cancel = True
+        Else
+            Me.Close()
+        End If
+    End Sub
+
     Public Sub InserirDados_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' carrega os dados de inserimento
         txtDados.Text = Strings(0).Replace("{newline}", vbNewLine)
+        ' The form may first show at another size with no Resize event.
+        InserirDados_Resize(sender, e)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Coloca os dados inseridos na shell e insere na matriz de forca
         Dim aplica As String
-        Dim comandos() As String = Split(txtDados.Text, vbNewLine)
+        ' Rows end with CR LF or, typed with Enter under Mono, LF alone.
+        Dim comandos() As String = Split(Replace(txtDados.Text, vbCrLf, vbLf), vbLf)
         Dim per As String
         Dim cp() As String
         Dim r() As String
@@ -76,6 +92,7 @@ Public Class InserirDados
                 Else
                     comandos(n) = Strings(1) & comandos(n)
                     err = True
+                    Continue For
                 End If
                 r = Split(cp(2), ",")
                 ' The colour is written as "R,G,B", for example "255,0,0"; each part must be an
@@ -99,6 +116,7 @@ Public Class InserirDados
                 Else
                     comandos(n) = Strings(1) & comandos(n)
                     err = True
+                    Continue For
                 End If
                 r = Split(cp(2), ",")
                 cor = Color.FromArgb(r(0), r(1), r(2))
@@ -120,7 +138,7 @@ Public Class InserirDados
     Public Function colar_dados(ByVal copyboard As String)
         ' copiar dados para inserir
         ' separa os dados
-        a = Split(copyboard, vbNewLine)
+        a = Split(Replace(copyboard, vbCrLf, vbLf), vbLf)
         For linha As Integer = 0 To a.Length - 1
             ' Only the first tab becomes "/" and later tabs become spaces, so a pasted row
             ' "12<tab>5<tab>p" turns into "12/5 p", the layout the insert button parses.

@@ -33,6 +33,19 @@ Public Class LayoutDiagrama
     Public Declare Function GetAsyncKeyState Lib "User32.dll" _
        (ByVal vKey As System.Windows.Forms.Keys) As Integer
 
+    ''' <summary>
+    ''' Closing by the user only hides the form, so the same instance, with its language and its
+    ''' place in the main window, is kept for reuse.
+    ''' </summary>
+    Private Sub LayoutDiagrama_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Visible = False
+            e.Cancel = True
+        Else
+            Me.Close()
+        End If
+    End Sub
+
     Public Sub LayoutDiagram_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '===============configurações para picture box===================

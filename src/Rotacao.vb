@@ -28,6 +28,19 @@ Public Class Rotacao
     Private gr As System.Drawing.Graphics
     Private bmp As Bitmap
     
+    ''' <summary>
+    ''' Closing by the user only hides the form, so the same instance, with its language and its
+    ''' place in the main window, is kept for reuse.
+    ''' </summary>
+    Private Sub Rotacao_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            Me.Visible = False
+            e.Cancel = True
+        Else
+            Me.Close()
+        End If
+    End Sub
+
     Public Sub Rotacao_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Atribui os valores às listas (tipo de atitude - polo ou mergulho)
         ListBox2.Items.Clear()

@@ -108,4 +108,84 @@ Public Class DataTableTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ToolWindowsClosedWithTheirXOpenAgainAsTheFirstTime()
+        Session.Run(
+            Sub()
+                With Forms.Geral
+                    .NovoArthaudEAngelierToolStripMenuItem.PerformClick()
+                    Dim windows As New Dictionary(Of ToolStripMenuItem, Func(Of Form)) From {
+                        {.mnuConversor, Function() Forms.Conversor}, {.RotacionarToolStripMenuItem, Function() Forms.Rotacao},
+                        {.mnufrminserir, Function() Forms.InserirDados}, {.MétDeArthaudEAngelierToolStripMenuItem, Function() Forms.ArthAng},
+                        {.mnuEditarLayout, Function() Forms.LayoutDiagrama}}
+                    For Each window In windows
+                        window.Key.PerformClick()
+                        Dim title = window.Value()().Text
+                        window.Value()().Close()
+                        window.Key.PerformClick()
+                        Assert.True(window.Value()().Visible)
+                        Assert.Same(Forms.Geral, window.Value()().MdiParent)
+                        Assert.Equal(title, window.Value()().Text)
+                    Next
+                End With
+                Assert.Equal({"Plane", "Lineation"}, Forms.Conversor.ListBox2.Items.Cast(Of String)().ToArray())
+                Assert.Equal(3, Forms.Conversor.ListBox1.Items.Count)
+                Assert.Equal(5, Forms.ArthAng.tsComboBox1.Items.Count)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CustomColoursChangeValuesAndPasteKeepEveryColumn()
+        Session.Run(
+            Sub()
+                OpenProject("120/45/P", "200/60/P", "030/20/L")
+                With Forms.Geral
+                    .txtazi.Text = "10"
+                    .txtmergulho.Text = "5"
+                    .txttipo.SelectedIndex = 0
+                    Expect(PickColour())
+                    .txtcor.SelectedIndex = 4
+                    .mnuinserir.PerformClick()
+                End With
+                Dim picked = Rows()(3).Split("/"c)(3)
+                Assert.StartsWith("255,", picked)
+                Assert.NotEqual("255,0,0,0", picked)
+                Select_(0)
+                Expect(PickColour())
+                Forms.Dados.txtCor2.SelectedIndex = 4
+                Forms.Dados.txtTipo2.SelectedIndex = 1
+                Forms.Dados.AlterarToolStripMenuItem.PerformClick()
+                Assert.Equal("120/45/Lineation/" & picked, Rows()(0))
+                ' A dip alone, with the azimuth box emptied, changes the dip alone.
+                Select_(1)
+                Forms.Dados.txtMer2.Text = "50"
+                Raise(Forms.Dados, "txtAzi2_Gotfocus", EventArgs.Empty)
+                Raise(Forms.Dados, "txtAzi2_LostFocus", EventArgs.Empty)
+                Forms.Dados.AlterarToolStripMenuItem.PerformClick()
+                Assert.Equal("200/50/Plane/255,0,0,0", Rows()(1))
+                Select_(2)
+                Raise(Forms.Dados, "ListView1_KeyDown", New KeyEventArgs(Keys.C Or Keys.Control))
+                Raise(Forms.Dados, "ListView1_KeyDown", New KeyEventArgs(Keys.V Or Keys.Control))
+                Dim pasted = Forms.Dados.ListView1.Items(4)
+                Assert.All(pasted.SubItems.Cast(Of ListViewItem.ListViewSubItem)(), Sub(c) Assert.Equal(pasted.Bounds.Y, c.Bounds.Y))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BulkEntrySplitsTypedRowsAndSkipsMarkedOnes()
+        Session.Run(
+            Sub()
+                Forms.Geral.mnuNovo.PerformClick()
+                Forms.Geral.mnufrminserir.PerformClick()
+                With Forms.InserirDados
+                    Assert.True(.ClientRectangle.Contains(.Button1.Bounds))
+                    .txtDados.Text = "# rows" & vbLf & "120/45 p" & vbLf & "030/20 l" & vbLf & "200/30 q 255,0,0"
+                    Expect(Reply(DialogResult.OK))
+                    .Button1.PerformClick()
+                    Assert.Equal({"120/45/Plane/255,0,0,0", "030/20/Lineation/255,0,0,0"}, Rows())
+                    Assert.Contains(.Strings(1) & "200/30 q 255,0,0", .txtDados.Text)
+                End With
+            End Sub)
+    End Sub
+
 End Class
