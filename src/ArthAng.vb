@@ -508,6 +508,8 @@ Public Class ArthAng
                 Next JJ
             Next II
         End If
+        ' The loops above use P2 as a plunge; calculartensores reads it as π/2.
+        P2 = 1.570796325
         calculartensores()
     End Sub
 

@@ -78,9 +78,10 @@ Public Class Conversor
                 auxrum = coord(0)
             End If
             If tipoclar = 0 Then
-                ' With type 0 the angle is shifted by 90 and folded into a quadrant. 120 becomes
-                ' 30 with ne/se, and 210 becomes 120, then nw/sw with 60.
-                auxrum = System.Math.Abs(auxrum - 90)
+                ' With type 0 the dip direction becomes the strike (dip direction - 90, kept in
+                ' 0..359) and is folded into a quadrant. 120 becomes 30 with ne/se, 210 becomes 120,
+                ' then nw/sw with 60, and 045 becomes 315, then nw/ne with 45.
+                auxrum = (auxrum + 270) Mod 360
                 If auxrum >= 0 And auxrum < 90 Then
                     rumrum = "ne"
                     rummer = "se"
@@ -101,7 +102,7 @@ Public Class Conversor
                     auxrum = 360 - auxrum
                 End If
             ElseIf tipoclar = 1 Then
-                auxrum = auxrum
+                auxrum = Math.Abs(Convert.ToSingle(auxrum))
                 ' With type 1 the angle is folded directly. 200 gives ne/sw with 20.
                 If auxrum >= 0 And auxrum < 90 Then
                     rumrum = "ne"
@@ -354,6 +355,10 @@ Public Class Conversor
                     tipoclar = 1
                 End If
             End If
+            ' Values of 360 or more wrap back before the padding, so 405 gives "045".
+            If dado >= 360 Then
+                dado = dado - 360
+            End If
             If dado.Length = 1 Then
                 dado = "00" + dado
             End If
@@ -362,9 +367,6 @@ Public Class Conversor
             End If
             If Len(auxmer) = 1 Then
                 auxmer = "0" & auxmer
-            End If
-            If dado >= 360 Then
-                dado = dado - 360
             End If
             dado = dado & "/" & auxmer
         End If

@@ -175,8 +175,8 @@ proximo:
         Gr = Graphics.FromImage(bmp)
         Gr.ResetClip()
         Path = New Drawing2D.GraphicsPath()
-        Path.AddEllipse(Convert.ToInt16(Diagrama.PictureBox1.Image.Width / 2 - Geral.R), Convert.ToInt16(Diagrama.PictureBox1.Image.Height / 2 - Geral.R) - 1, 2 * Geral.R - 2, 2 * Geral.R - 2)
-        ' Petals longer than the limit are cut at the circle of radius R.
+        Path.AddEllipse(Geral.X0 - Geral.R + 1, Geral.Y0 - Geral.R + 1, 2 * Geral.R - 2, 2 * Geral.R - 2)
+        ' Petals longer than the limit are cut at the circle of radius R, around the net's centre.
         Gr.SetClip(Path)
         Gr.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         Gr.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias

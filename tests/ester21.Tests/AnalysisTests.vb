@@ -56,6 +56,30 @@ Public Class AnalysisTests
     End Sub
 
     <Fact>
+    Public Sub RosePetalsPastTheLimitEndOnTheRim()
+        Session.Run(
+            Sub()
+                OpenProject("315/20/L")
+                Forms.Geral.tbRoseta.PerformClick()
+                Dim centre = NetPoint(0, 90)
+                Dim at = Function(azimuth As Double, distance As Double) New Point(CInt(centre.X + distance * Math.Sin(azimuth * Math.PI / 180)), CInt(centre.Y - distance * Math.Cos(azimuth * Math.PI / 180)))
+                With Forms.Roseta
+                    .planos.Checked = False
+                    .lineamentos.Checked = True
+                    .itenstodos.Checked = True
+                    .roseta360.Checked = True
+                    .txtMaxIntervalo.Text = "50"
+                    .Button5.PerformClick()
+                    Assert.True(NetShows(at(315, 196), Color.SkyBlue))
+                    Assert.False(NetShows(at(315, 206), Color.SkyBlue))
+                    Forms.Dados.ListView1.Items(0).Text = "175"
+                    .Button5.PerformClick()
+                    Assert.True(NetShows(at(175, 196), Color.SkyBlue))
+                End With
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ContouringGivesTheHighestPercentageAndTheLegend()
         Session.Run(
             Sub()
@@ -88,6 +112,32 @@ Public Class AnalysisTests
                     .AdicionarOsDadosAoProjetoToolStripMenuItem.PerformClick()
                 End With
                 Assert.Equal({"120/20/Plane/255, 0, 0, 0"}, Rows())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConverterTurnsPlanesDippingNorthEastAndQuadrantLineationsBack()
+        Session.Run(
+            Sub()
+                Forms.Geral.mnuNovo.PerformClick()
+                Forms.Geral.mnuConversor.PerformClick()
+                With Forms.Conversor
+                    For Each type In {0, 1}
+                        .TextBox1.Text = "045/30"
+                        .ListBox2.SelectedIndex = type
+                        .Button2.PerformClick()
+                    Next
+                    .ListBox1.SelectedIndex = 0
+                    .Button1.PerformClick()
+                    Assert.Equal("N315/30NE", .ListView2.Items(0).Text)
+                    .ListBox1.SelectedIndex = 1
+                    .Button1.PerformClick()
+                    Assert.Equal({"N45W/30NE", "N45E/30NE"}, .ListView2.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
+                    .ListView2.Items(0).Selected = True
+                    .ListView2.Items(1).Selected = True
+                    .AdicionarOsDadosAoProjetoToolStripMenuItem.PerformClick()
+                End With
+                Assert.Equal({"045/30", "045/30"}, Rows().Select(Function(r) r.Substring(0, 6)).ToArray())
             End Sub)
     End Sub
 
@@ -175,8 +225,16 @@ Public Class AnalysisTests
                     Assert.Contains("Attitudes read: 6" & vbNewLine & "Attitudes used: 6", .RichTextBox1.Text)
                     Assert.Contains("t1: 0/0", .RichTextBox1.Text)
                     Assert.True(NetShows(NetPoint(CDbl(normal.Groups(1).Value), CDbl(normal.Groups(2).Value)), .Label1.BackColor))
+                    Dim arthaud = .RichTextBox1.Text
                     .btnAngelier.PerformClick()
-                    Assert.Matches("t3: \d+/\d+", .RichTextBox1.Text)
+                    ' Three axes at right angles, sigma 1 near vertical.
+                    Dim axes = {"t1", "t2", "t3"}.Select(Function(t) Regex.Match(.RichTextBox1.Text, "  " & t & ": (\d+)/(\d+)").Groups).Select(Function(g) {CDbl(g(1).Value) * Math.PI / 180, CDbl(g(2).Value) * Math.PI / 180}).Select(Function(a) {Math.Sin(a(0)) * Math.Cos(a(1)), Math.Cos(a(0)) * Math.Cos(a(1)), Math.Sin(a(1))}).ToArray()
+                    Assert.True(Math.Asin(axes(0)(2)) > 70 * Math.PI / 180, .RichTextBox1.Text)
+                    For Each pair In {({0, 1}), ({0, 2}), ({1, 2})}
+                        Assert.True(Math.Abs(Enumerable.Range(0, 3).Sum(Function(k) axes(pair(0))(k) * axes(pair(1))(k))) < 0.05, .RichTextBox1.Text)
+                    Next
+                    .btnArthaud.PerformClick()
+                    Assert.Equal(arthaud, .RichTextBox1.Text)
                     Forms.Geral.tbApagar.PerformClick()
                     .Button4.PerformClick()
                     Assert.True(NetShows(NetPoint(90, 60), Color.Black))
