@@ -162,10 +162,9 @@ Public Class LayoutDiagrama
                 ' there.
                 pt.controls.item(0).tag = pt.controls.item(0).text
                 ' {%ndados} becomes the row count of Dados.ListView1 and {%nome} becomes
-                ' Geral.nome(0). The box on screen also shows the substituted text until the
-                ' editor mode restores it.
-                pt.controls.item(0).Text = pt.controls.item(0).Text.Replace("{%ndados}", Dados.ListView1.Items.Count)
-                pt.controls.item(0).Text = pt.controls.item(0).Text.Replace("{%nome}", Geral.nome(0))
+                ' Geral.nome(0). The box on screen also shows the substituted text, in its
+                ' alignment, until the editor mode restores it.
+                trocar_texto(pt.controls.item(0), pt.controls.item(0).Text.Replace("{%ndados}", Dados.ListView1.Items.Count).Replace("{%nome}", Geral.nome(0)))
                 strformat = New StringFormat
                 If pt.controls.item(0).SelectionAlignment = HorizontalAlignment.Left Then
                     strformat.Alignment = StringAlignment.Near
@@ -196,7 +195,7 @@ Public Class LayoutDiagrama
             If i.Tag = "legenda_estat" Then
                 i.visible = False
             End If
-            If i.Tag = "texto" Then
+            If i.Tag = "texto" Or i.tag = "texto_arthang" Or i.tag = "texto_contagem" Then
                 i.visible = False
             End If
         Next
@@ -213,6 +212,18 @@ Public Class LayoutDiagrama
         tsRetornareditor.Enabled = True
         mnulaySalvar.Enabled = False
         tsSalvarImagem.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Gives a text box new text in the alignment it had: under Mono a RichTextBox given new text
+    ''' goes back to left alignment.
+    ''' </summary>
+    Private Sub trocar_texto(ByVal caixa As RichTextBox, ByVal texto As String)
+        Dim alinhamento As HorizontalAlignment = caixa.SelectionAlignment
+        caixa.Text = texto
+        caixa.SelectAll()
+        caixa.SelectionAlignment = alinhamento
+        caixa.Select(0, 0)
     End Sub
 
     Private Sub ApagarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ApagarToolStripMenuItem.Click
@@ -377,7 +388,7 @@ Public Class LayoutDiagrama
             'restaura o texto original dos objetos de texto antes de editar
             If i.Tag = "texto" Or i.tag = "texto_arthang" Or i.tag = "texto_contagem" Then
                 i.visible = True
-                i.controls.item(0).text = i.controls.item(0).tag
+                trocar_texto(i.controls.item(0), i.controls.item(0).tag)
             End If
         Next
         '================================
@@ -549,12 +560,13 @@ erro:
                     EmBrancoToolStripMenuItem_Click(sender, e)
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Width = aux(1)
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Width = aux(1) - 6
-                    Me.Controls(Me.Controls.IndexOfKey(controleativo)).Height = aux(2)
-                    Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Height = aux(2) - 6
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Top = aux(3)
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Left = aux(4)
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Text = AES_Desencriptar(aux(5), "Ester_2.1")
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Font = New Font(aux(6), Convert.ToSingle(aux(7)), fstyle)
+                    ' The height is set after the font: under Mono a new font drops the box to one line.
+                    Me.Controls(Me.Controls.IndexOfKey(controleativo)).Height = aux(2)
+                    Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Height = aux(2) - 6
                     With CType(Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0), RichTextBox)
                         .SelectAll()
                         ' Alignment is stored as the integer of HorizontalAlignment and applied to
@@ -571,12 +583,12 @@ erro:
                         ArthaudEAngelierToolStripMenuItem_Click(sender, e)
                         Me.Controls(Me.Controls.IndexOfKey(controleativo)).Width = aux(1)
                         Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Width = aux(1) - 6
-                        Me.Controls(Me.Controls.IndexOfKey(controleativo)).Height = aux(2)
-                        Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Height = aux(2) - 6
                         Me.Controls(Me.Controls.IndexOfKey(controleativo)).Top = aux(3)
                         Me.Controls(Me.Controls.IndexOfKey(controleativo)).Left = aux(4)
                         Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Text = AES_Desencriptar(aux(5), "Ester_2.1")
                         Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Font = New Font(aux(6), Convert.ToSingle(aux(7)), fstyle)
+                        Me.Controls(Me.Controls.IndexOfKey(controleativo)).Height = aux(2)
+                        Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Height = aux(2) - 6
                         With CType(Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0), RichTextBox)
                             .SelectAll()
                             .SelectionAlignment = CInt(aux(8))
@@ -591,12 +603,12 @@ erro:
                             ContagemEstatísticaToolStripMenuItem1_Click(sender, e)
                             Me.Controls(Me.Controls.IndexOfKey(controleativo)).Width = aux(1)
                             Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Width = aux(1) - 6
-                            Me.Controls(Me.Controls.IndexOfKey(controleativo)).Height = aux(2)
-                            Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Height = aux(2) - 6
                             Me.Controls(Me.Controls.IndexOfKey(controleativo)).Top = aux(3)
                             Me.Controls(Me.Controls.IndexOfKey(controleativo)).Left = aux(4)
                             Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Text = AES_Desencriptar(aux(5), "Ester_2.1")
                             Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Font = New Font(aux(6), Convert.ToSingle(aux(7)), fstyle)
+                            Me.Controls(Me.Controls.IndexOfKey(controleativo)).Height = aux(2)
+                            Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Height = aux(2) - 6
                             With CType(Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0), RichTextBox)
                                 .SelectAll()
                                 .SelectionAlignment = CInt(aux(8))

@@ -39,6 +39,9 @@ Public Class LayoutTests
                     .tsTextoContEst.PerformClick()
                     Assert.Equal(Forms.ControleEst.TextBox3.Text, Box(4).Controls(0).Text)
                     Box(2).Controls(0).Text = "{%ndados} rows"
+                    Dim centred = CType(Box(2).Controls(0), RichTextBox)
+                    centred.SelectAll()
+                    centred.SelectionAlignment = HorizontalAlignment.Center
                     Dim places = {New Point(5, 5), New Point(400, 5), New Point(400, 200), New Point(5, 300), New Point(200, 300)}
                     Dim sizes = {New Size(200, 200), New Size(150, 150), New Size(150, 30), New Size(150, 150), New Size(150, 60)}
                     For n = 0 To 4
@@ -50,7 +53,10 @@ Public Class LayoutTests
                     Assert.Equal("2 rows", Box(2).Controls(0).Text)
                     For n = 0 To 4
                         Assert.True(Inked(.PictureBox1.Image, New Rectangle(places(n) + New Size(3, 3), sizes(n) - New Size(6, 6))), "object " & n)
+                        Assert.False(Box(n).Visible, "object " & n)
                     Next
+                    ' The centred text leaves the left of its box blank.
+                    Assert.False(Inked(.PictureBox1.Image, New Rectangle(places(2) + New Size(5, 5), New Size(30, 20))))
                     Expect(ChooseFile(png))
                     .tsSalvarImagem.PerformClick()
                     Using saved = Image.FromFile(png)
@@ -59,6 +65,8 @@ Public Class LayoutTests
                     Box(4).Controls(0).Text = "changed"
                     .tsRetornareditor.PerformClick()
                     Assert.Equal("{%ndados} rows", Box(2).Controls(0).Text)
+                    centred.SelectAll()
+                    Assert.Equal(HorizontalAlignment.Center, centred.SelectionAlignment)
                     Assert.Equal(Forms.ControleEst.TextBox3.Text, Box(4).Controls(0).Text)
                     Expect(ChooseFile(layoutFile))
                     .tsSalvarLayout.PerformClick()
@@ -67,8 +75,8 @@ Public Class LayoutTests
                     Next
                     Expect(ChooseFile(layoutFile))
                     .tsCarregarLayout.PerformClick()
-                    Dim tags = .Controls.Cast(Of Control)().Where(Function(c) c.Name.EndsWith(" b")).OrderBy(Function(c) c.Left + 1000 * c.Top).Select(Function(c) c.Tag & "@" & c.Left & "," & c.Top).ToArray()
-                    Assert.Equal({"diagrama@5,5", "legenda_estat@400,5", "texto@400,200", "texto_arthang@5,300", "texto_contagem@200,300"}, tags)
+                    Dim tags = .Controls.Cast(Of Control)().Where(Function(c) c.Name.EndsWith(" b")).OrderBy(Function(c) c.Left + 1000 * c.Top).Select(Function(c) c.Tag & "@" & c.Left & "," & c.Top & " " & c.Controls(0).Height).ToArray()
+                    Assert.Equal({"diagrama@5,5 194", "legenda_estat@400,5 144", "texto@400,200 24", "texto_arthang@5,300 144", "texto_contagem@200,300 54"}, tags)
                 End With
             End Sub)
     End Sub
