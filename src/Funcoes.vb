@@ -40,7 +40,8 @@ Module Funcoes
             linha = arq.ReadLine
             If Len(linha) < 2 Then
                 MsgBox(Geral.Strings(29), MsgBoxStyle.Critical)
-                Application.Exit()
+                ' The settings cannot be read: the program ends here, as verificar_idiomas does.
+                End
             End If
             If lim = 0 Then
                 If Not linha = "" Then
@@ -734,8 +735,15 @@ err2:
                     itm.Checked = False
                 End If
             Next
+            ' Under Mono a focused box of the entry tool bar shrinks to nothing when its tool bar
+            ' is re-texted, so the tool bar itself takes the focus while the texts change.
+            Geral.ToolStrip2.Focus()
             For Each frm As Form In forms
                 carregar_idioma(xmldoc, frm)
+            Next
+            ' Empty recent slots (no path) take the new language's text, so they stay empty.
+            For i = 0 To 9
+                If Geral.mnuArquivosRecentes.DropDownItems(i).ToolTipText = "" Then Geral.mnuArquivosRecentes.DropDownItems(i).Text = "<" & Geral.Strings(6) & ">"
             Next
             About.AboutBox1_Load(New Object, New EventArgs)
             ArthAng.ArthAng_Load(New Object, New EventArgs)

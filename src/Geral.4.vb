@@ -110,7 +110,7 @@ L0:
 
     Private Sub txtTipo_Gotfocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txttipo.GotFocus
         txttipo.ForeColor = Color.Black
-        txttipo.SelectedItem = 0
+        txttipo.SelectedIndex = 0
     End Sub
 
     Private Sub txtMergulho_Gotfocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtmergulho.GotFocus
@@ -163,7 +163,7 @@ L0:
     Private Sub txtTipo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txttipo.LostFocus
         If txttipo.Text = "" Then
             txttipo.ForeColor = Color.Silver
-            txttipo.SelectedItem = 0
+            txttipo.SelectedIndex = 0
         End If
     End Sub
 

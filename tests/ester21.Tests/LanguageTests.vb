@@ -26,4 +26,26 @@ Public Class LanguageTests
             End Sub, keepSettings:=True)
     End Sub
 
+    <Fact>
+    Public Sub LanguageChangeKeepsTheEntryBoxAndTheEmptyRecentSlots()
+        Session.Run(
+            Sub()
+                With Forms.Geral
+                    .mnuNovo.PerformClick()
+                    Raise(Forms.Geral, "txtTipo_Gotfocus", EventArgs.Empty)
+                    Assert.Equal("Plane", .txttipo.Text)
+                    .txtazi.Text = "120"
+                    .txtmergulho.Text = "45"
+                    Raise(Forms.Geral, "txtMergulho_KeyDown", New KeyEventArgs(Keys.Enter))
+                    Choose("pt-BR")
+                    .txtazi.Text = "200"
+                    .txtmergulho.Text = "30"
+                    Raise(Forms.Geral, "txtMergulho_KeyDown", New KeyEventArgs(Keys.Enter))
+                    Assert.Equal({"120", "200"}, Rows().Select(Function(r) r.Split("/"c)(0)).ToArray())
+                    Assert.True(.txtazi.Width > 20, .txtazi.Width.ToString())
+                End With
+            End Sub)
+        Assert.Equal(Enumerable.Repeat("***0", 10), File.ReadAllLines(IOPath.Combine(Folder, "Configs.con")).Skip(2))
+    End Sub
+
 End Class

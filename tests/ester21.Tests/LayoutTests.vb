@@ -128,12 +128,6 @@ Public Class LayoutTests
             End Sub)
     End Sub
 
-    Private Shared Sub Xdotool(args As String)
-        Using p = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False})
-            p.WaitForExit()
-        End Using
-    End Sub
-
     <Fact>
     Public Sub ObjectMenusChangeTheObjectUnderThePointer()
         Session.Run(

@@ -153,6 +153,13 @@ Friend Module Session
         target.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {target, e})
     End Sub
 
+    ''' <summary>Runs xdotool on the X display, as a user's keys and pointer.</summary>
+    Public Sub Xdotool(args As String)
+        Using p = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False})
+            If Not p.WaitForExit(30000) Then p.Kill()
+        End Using
+    End Sub
+
     ''' <summary>Writes a file of the given lines in the work folder and returns its path.</summary>
     Public Function WorkFile(name As String, ParamArray lines As String()) As String
         Dim p = IOPath.Combine(Work, name)

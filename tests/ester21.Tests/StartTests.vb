@@ -50,4 +50,23 @@ Public Class StartTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub DamagedSettingsFileSaysSoAndEndsTheProgram()
+        Dim appData = IOPath.Combine(Work, "damaged")
+        Directory.CreateDirectory(IOPath.Combine(appData, "Ester 2.1", "Languages"))
+        For Each f In Directory.GetFiles(IOPath.Combine(Folder, "Languages"))
+            File.Copy(f, IOPath.Combine(appData, "Ester 2.1", "Languages", IOPath.GetFileName(f)), True)
+        Next
+        File.WriteAllLines(IOPath.Combine(appData, "Ester 2.1", "Configs.con"), {"en-US", ""})
+        Dim start As New ProcessStartInfo("mono", """" & IOPath.Combine(AppDomain.CurrentDomain.BaseDirectory, "ester21.exe") & """") With {.UseShellExecute = False, .RedirectStandardError = True}
+        start.EnvironmentVariables("XDG_CONFIG_HOME") = appData
+        Using program = Process.Start(start)
+            ' The user presses Enter on the message.
+            Xdotool("search --sync --name ""^ester21$"" windowfocus --sync key Return")
+            Assert.True(program.WaitForExit(30000), "the program did not end")
+            Assert.Equal("", program.StandardError.ReadToEnd())
+            Assert.Equal(0, program.ExitCode)
+        End Using
+    End Sub
+
 End Class
