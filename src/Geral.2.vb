@@ -221,9 +221,7 @@ Partial Public Class Geral
     End Sub
 
     Private Sub mnuAbrir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbrir.Click
-        ' Leaves ArthAng mode before opening, so its controls are off while the project loads.
-        is_ArthAng = False
-        ativar_arthang(is_ArthAng)
+        ' abrirprojeto leaves ArthAng mode once a file is chosen, before the project loads.
         Call abrirprojeto("/", "", False)
     End Sub
 

@@ -6,8 +6,6 @@ Partial Public Class Geral
     Inherits System.Windows.Forms.Form
 
     Private Sub mnuAbrirArthAng_Click(sender As Object, e As EventArgs) Handles mnuAbrirArthAng.Click
-        is_ArthAng = True
-        ativar_arthang(is_ArthAng)
         abrirprojeto("/", , True)
     End Sub
 
@@ -40,9 +38,6 @@ Partial Public Class Geral
             Salvardlg.FileName = endcompleto
             nome = Split(Abrirdlg.SafeFileName, ".")
             aux = ""
-            ' A recent slot sets the mode and the columns that its project was kept in.
-            Me.is_ArthAng = is_ArthAng
-            ativar_arthang(is_ArthAng)
             If nome.Length >= 2 Then
                 For i = 0 To nome.Length() - 2
                     aux = aux & nome(i)
@@ -50,6 +45,10 @@ Partial Public Class Geral
             Else : aux = nome(0)
             End If
         End If
+        ' Once a file is chosen, the mode and its columns follow it: the menu's, or the one its
+        ' recent slot was kept in.
+        Me.is_ArthAng = is_ArthAng
+        ativar_arthang(is_ArthAng)
         If Abrirdlg.FileName = "" Then Exit Function
         arq = New StreamReader(Abrirdlg.FileName, True)
         If Not arq.EndofStream Then

@@ -224,10 +224,11 @@ Public Class ProjectFileTests
                 Forms.Geral.mnuAbrirArthAng.PerformClick()
                 Assert.Equal({"120/45/Plane/255,255,0,0/030/20/N"}, Rows())
                 ' A cancelled Open leaves the table as it was.
-                Forms.Dados.ListView1.Items.Clear()
+                Forms.Dados.ListView1.Items.RemoveAt(0)
                 Expect(Press("Cancel"))
-                Forms.Geral.mnuAbrirArthAng.PerformClick()
+                Forms.Geral.mnuAbrir.PerformClick()
                 Assert.Empty(Rows())
+                Assert.Equal(7, Forms.Dados.ListView1.Columns.Count)
                 ' A new project has no file: Save asks for one.
                 Forms.Geral.mnuNovo.PerformClick()
                 Forms.Geral.txtazi.Text = "10"
