@@ -30,28 +30,38 @@ Public Class AnalysisTests
             End Sub)
     End Sub
 
+    ''' <summary>Draws the rose of every lineation on 360 degrees, with the petals' limit in percent.</summary>
+    Private Shared Sub DrawLineationRose(Optional limit As String = Nothing)
+        With Forms.Roseta
+            .planos.Checked = False
+            .lineamentos.Checked = True
+            .itenstodos.Checked = True
+            .roseta360.Checked = True
+            If limit IsNot Nothing Then .txtMaxIntervalo.Text = limit
+            .Button5.PerformClick()
+        End With
+    End Sub
+
+    ''' <summary>The point of the net at distance pixels from its centre towards azimuth.</summary>
+    Private Shared Function RosePoint(azimuth As Double, distance As Double) As Point
+        Dim centre = NetPoint(0, 90)
+        Return New Point(CInt(centre.X + distance * Math.Sin(azimuth * Math.PI / 180)), CInt(centre.Y - distance * Math.Cos(azimuth * Math.PI / 180)))
+    End Function
+
     <Fact>
     Public Sub RoseDrawsPetalsInTheSectorsOfTheData()
         Session.Run(
             Sub()
                 OpenProject("010/20/L", "015/30/L", "100/40/L")
                 Forms.Geral.tbRoseta.PerformClick()
-                With Forms.Roseta
-                    Assert.True(.Visible)
-                    .planos.Checked = False
-                    .lineamentos.Checked = True
-                    .itenstodos.Checked = True
-                    .roseta360.Checked = True
-                    .Button5.PerformClick()
-                End With
-                Dim centre = NetPoint(0, 90)
-                Dim at = Function(azimuth As Double, distance As Double) New Point(CInt(centre.X + distance * Math.Sin(azimuth * Math.PI / 180)), CInt(centre.Y - distance * Math.Cos(azimuth * Math.PI / 180)))
+                Assert.True(Forms.Roseta.Visible)
+                DrawLineationRose()
                 ' Two of three lineations in 10-20: 67% of the radius; one in 100-110: 33%.
-                Assert.True(NetShows(at(15, 120), Color.SkyBlue))
-                Assert.False(NetShows(at(15, 145), Color.SkyBlue))
-                Assert.True(NetShows(at(105, 55), Color.SkyBlue))
-                Assert.False(NetShows(at(105, 80), Color.SkyBlue))
-                Assert.False(NetShows(at(60, 30), Color.SkyBlue))
+                Assert.True(NetShows(RosePoint(15, 120), Color.SkyBlue))
+                Assert.False(NetShows(RosePoint(15, 145), Color.SkyBlue))
+                Assert.True(NetShows(RosePoint(105, 55), Color.SkyBlue))
+                Assert.False(NetShows(RosePoint(105, 80), Color.SkyBlue))
+                Assert.False(NetShows(RosePoint(60, 30), Color.SkyBlue))
             End Sub)
     End Sub
 
@@ -61,21 +71,12 @@ Public Class AnalysisTests
             Sub()
                 OpenProject("315/20/L")
                 Forms.Geral.tbRoseta.PerformClick()
-                Dim centre = NetPoint(0, 90)
-                Dim at = Function(azimuth As Double, distance As Double) New Point(CInt(centre.X + distance * Math.Sin(azimuth * Math.PI / 180)), CInt(centre.Y - distance * Math.Cos(azimuth * Math.PI / 180)))
-                With Forms.Roseta
-                    .planos.Checked = False
-                    .lineamentos.Checked = True
-                    .itenstodos.Checked = True
-                    .roseta360.Checked = True
-                    .txtMaxIntervalo.Text = "50"
-                    .Button5.PerformClick()
-                    Assert.True(NetShows(at(315, 196), Color.SkyBlue))
-                    Assert.False(NetShows(at(315, 206), Color.SkyBlue))
-                    Forms.Dados.ListView1.Items(0).Text = "175"
-                    .Button5.PerformClick()
-                    Assert.True(NetShows(at(175, 196), Color.SkyBlue))
-                End With
+                DrawLineationRose("50")
+                Assert.True(NetShows(RosePoint(315, 196), Color.SkyBlue))
+                Assert.False(NetShows(RosePoint(315, 206), Color.SkyBlue))
+                Forms.Dados.ListView1.Items(0).Text = "175"
+                Forms.Roseta.Button5.PerformClick()
+                Assert.True(NetShows(RosePoint(175, 196), Color.SkyBlue))
             End Sub)
     End Sub
 
