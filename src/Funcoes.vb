@@ -339,12 +339,14 @@ Module Funcoes
             Loop
         Else
             MsgBox(Geral.Strings(9))
+            arq.close()
             Exit Sub
         End If
         MsgBox(Geral.Strings(10))
         arq.close()
         Exit Sub
 Err:
+        If arq IsNot Nothing Then arq.close()
         MsgBox(Geral.Strings(11))
     End Sub
 
@@ -413,7 +415,8 @@ Err:
                     linha = Replace(arq.readline, "              ", ";")
                     linha = Replace(linha, "             ", ";")
                     linha = Replace(linha, "   ", "")
-                    If linha = "" Then GoTo err
+                    ' A blank line ends the data block.
+                    If linha = "" Then Exit Do
                     partes = Split(linha, ";")
                     item = New ListViewItem(Val(partes(1)))
                     item.SubItems.Add(Val(partes(2)))
@@ -428,6 +431,7 @@ err:
         arq.close()
         Exit Sub
 err2:
+        If arq IsNot Nothing Then arq.close()
         MsgBox(Geral.Strings(13))
     End Sub
 

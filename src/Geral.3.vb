@@ -107,9 +107,12 @@ Partial Public Class Geral
                 ' go to the table, and a sixth field holds the colour.
                 Tipo = Split(Strings(1), ";")(0)
                 If Linha.Length > 5 Then
-                    If Linha(3) = Nothing Then corb = Color.Black
-                    a = Split(Linha(5), ",")
-                    corb = Color.FromArgb(a(0), a(1), a(2), a(3))
+                    If Linha(5) = Nothing Then
+                        corb = Color.Black
+                    Else
+                        a = Split(Linha(5), ",")
+                        corb = Color.FromArgb(a(0), a(1), a(2), a(3))
+                    End If
                 Else
                     corb = Color.Black
                 End If
@@ -152,8 +155,10 @@ Partial Public Class Geral
         Dados.ListView1.Enabled = True
         ToolStripProgressBar1.Style = ProgressBarStyle.Continuous
         Exit Function
-' On any read or conversion error the table stays disabled and the error goes to tratarerro.
+' On any read or conversion error the reader is closed, the table stays disabled and the error
+' goes to tratarerro.
 erro:   FileClose(1)
+        If arq IsNot Nothing Then arq.Close()
         If Separador <> "/" Then
             Salvardlg.FileName = ""
             Abrirdlg.FileName = ""

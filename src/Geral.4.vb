@@ -78,9 +78,10 @@ L0:
                 Next
             End If
         End With
-' Errors after the switch jump here and end the click silently, with no message, unlike
-' tbLineacoes_Click.
+        Exit Sub
+' Errors after the switch are reported, as in tbLineacoes_Click.
 L0:
+        tratarerro(Err)
     End Sub
 
     ''' <summary>

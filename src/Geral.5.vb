@@ -78,8 +78,9 @@ Partial Public Class Geral
                 Dados.Visible = True
                 Diagrama.Visible = True
                 Dados.ListView1.Items.Clear()
-                ' Keeping the imported path as the save name makes closing ask whether to save.
-                Salvardlg.FileName = Abrirdlg.FileName
+                ' The imported file is in another format, so it is not kept as the save name: closing
+                ' does not offer to write the project over it, and Save asks for a file.
+                Salvardlg.FileName = ""
 
                 'Extrair o nome do arquivo
                 nome = Split(Abrirdlg.SafeFileName, ".")
@@ -111,7 +112,7 @@ Partial Public Class Geral
                 Diagrama.Visible = True
                 'Recomendavel fechar todos os projetos abertos para abrir um novo.
                 Dados.ListView1.Items.Clear()
-                Salvardlg.FileName = Abrirdlg.FileName
+                Salvardlg.FileName = ""
 
                 'Extrair o nome do arquivo
                 nome = Split(Abrirdlg.SafeFileName, ".")
@@ -209,8 +210,8 @@ Partial Public Class Geral
 
     'Função Importar dados com um parâmetro opcional que vale falso caso não atribuído
     Public Sub Importar_dados(ByVal Tipo As String, ByVal Separador As String, Optional ByVal ArthAng As Boolean = False)
-        ' A failure anywhere below jumps to Er, which closes file 1 and reports the error. That
-        ' covers a line with too few fields and non-numeric text.
+        ' A failure anywhere below jumps to Er, which closes file 1, restores the dialog and reports
+        ' the error. That covers a line with too few fields and non-numeric text.
         On Error GoTo Er
         antes = New Object(1) {}
         antes(0) = Abrirdlg.Filter
@@ -270,6 +271,8 @@ Fim:    Abrirdlg.Filter = antes(0)
         FileClose(1)
         Exit Sub
 Er:     FileClose(1)
+        Abrirdlg.Filter = antes(0)
+        Abrirdlg.FileName = antes(1)
         tratarerro(Err())
     End Sub
 
@@ -310,6 +313,8 @@ Er:     FileClose(1)
         End If
 Er:
         arq.Close()
+        ' An empty list comes here with no error; a failed write is reported.
+        If Err.Number <> 0 Then tratarerro(Err())
         Salvardlg.FileName = antes(0)
 
     End Sub

@@ -53,12 +53,12 @@ Public Class ProjectFileTests
 
     <Fact>
     Public Sub OpenArthaudAngelierProjectAddsTheFaultColumns()
-        Dim faults = WorkFile("faults.txt", "120/45/030/20/N/255,0,0,0", "200/60/250/55/D/255,255,0,0")
+        Dim faults = WorkFile("faults.txt", "120/45/030/20/N/255,0,0,0", "200/60/250/55/D/255,255,0,0", "300/30/310/25/S/")
         Session.Run(
             Sub()
                 Expect(ChooseFile(faults))
                 Forms.Geral.mnuAbrirArthAng.PerformClick()
-                Assert.Equal({"120/45/Plane/255,0,0,0/030/20/N", "200/60/Plane/255,255,0,0/250/55/D"}, Rows())
+                Assert.Equal({"120/45/Plane/255,0,0,0/030/20/N", "200/60/Plane/255,255,0,0/250/55/D", "300/30/Plane/255,0,0,0/310/25/S"}, Rows())
                 Assert.Equal("Ester 2.1 - faults - Arthaud & Angelier", Forms.Geral.Text)
                 Assert.True(Forms.ArthAng.Visible)
             End Sub)
@@ -134,11 +134,13 @@ Public Class ProjectFileTests
         Dim data = WorkFile("wrong.txt", "120;45")
         Session.Run(
             Sub()
+                Dim filter = Forms.Geral.Abrirdlg.Filter
                 Expect(ChooseFile(data))
                 Expect(Reply(DialogResult.OK))
                 Forms.Geral.ComoPlanosToolStripMenuItem.PerformClick()
                 Assert.Empty(Rows())
                 Assert.Equal("The data do not match the chosen format. Check the separator.", Messages.Single())
+                Assert.Equal(filter, Forms.Geral.Abrirdlg.Filter)
             End Sub)
     End Sub
 
@@ -165,7 +167,10 @@ Public Class ProjectFileTests
                 Forms.Geral.DadosDoStereonetToolStripMenuItem.PerformClick()
                 Assert.Equal({"120/40/Plane/255,0,0,0"}, Rows())
                 Assert.Equal("Import finished.", Messages.Single())
+                ' The imported file is not the project's: closing does not ask to save over it.
+                Forms.Geral.mnuFechar.PerformClick()
             End Sub)
+        Assert.Equal({"AD", "30" & vbTab & "40"}, File.ReadAllLines(data))
     End Sub
 
     <Fact>
@@ -200,9 +205,12 @@ Public Class ProjectFileTests
                 Forms.Geral.DadosDoStereonetToolStripMenuItem1.PerformClick()
                 Assert.Equal({"TP", "30.0" & vbTab & "20.0", "120.0" & vbTab & "45.0"}, File.ReadAllLines(stereonet))
                 Forms.Dados.ListView1.Items.Clear()
+                Messages.Clear()
                 Expect(ChooseFile(dips))
+                Expect(Reply(DialogResult.OK))
                 Forms.Geral.DadosDoRocsoftwareDipsToolStripMenuItem.PerformClick()
                 Assert.Equal({"30/20/Lineation/255,0,0,0", "120/45/Lineation/255,0,0,0"}, Rows())
+                Assert.Equal("Import finished.", Messages.Single())
             End Sub)
     End Sub
 
