@@ -17,7 +17,7 @@ Public Class ArthAng
     Const DADO As Integer = 1000
     Dim BIT(8) As Object
     Dim B, B2, D2, E2, F, H, C, A1, A2, A3 As Object
-    Dim I4, PS, M8, NISO, VIN, VPO As Integer, arq1 As StreamReader
+    Dim I4, PS, NISO, VIN, VPO As Integer, M8 As Double, arq1 As StreamReader
     ''' <summary>
     ''' FGRAU turns degrees into radians and FAGRAU turns radians into degrees; for example, 90 ×
     ''' FGRAU ≈ 1.5708.
@@ -319,18 +319,24 @@ Public Class ArthAng
                 ELinx(ELinx.Length - 1) = R9
             End If
         Next
+        ' With no attitude kept there is nothing to average: only the note is added.
+        If Axx.Length = 0 Then
+            relatorio(11) = relatorio(11) & Strings(21) & vbNewLine
+            Exit Sub
+        End If
         ' A rotina padrão é usada para calcular os tensores.
 
         n1 = Axx.Length - 1
         numz = n1
         numvalores = n1 + 1
+        ' The count read is taken before A is replaced by the kept attitudes.
+        relatorio(0) = A.Length
+        relatorio(1) = Axx.Length
         ReDim A(Axx.Length - 1), D(Dxx.Length - 1), ELin(ELinx.Length - 1)
         A = Axx
         D = Dxx
         ELin = ELinx
 
-        relatorio(0) = A.Length
-        relatorio(1) = Axx.Length
         calculartensores()
     End Sub
     ' Obtenção da orientação média das superfícies e linhas de instersão. Este procedimento é
@@ -385,6 +391,10 @@ Public Class ArthAng
             FLinx(FLinx.Length - 1) = FLin(B2)
             xx(xx.Length - 1) = x(B2)
         Next B2
+        If Axx.Length = 0 Then
+            relatorio(11) = relatorio(11) & Strings(21) & vbNewLine
+            Exit Sub
+        End If
         ' com a coleta de dados terminada, calculo a media
         ReDim Cx(18, 72), P(2), P0(1)
 
@@ -477,7 +487,8 @@ Public Class ArthAng
         Cx = Cx
         M8 = CInt((M8 / numz) * 10000) / 100
         VIN = CInt((10000 / numz) * VIN) / 100
-        MAX = 100 * M8
+        ' M8 keeps its hundredths, so MAX equals the highest cell.
+        MAX = CInt(100 * M8)
 
         ' TI is set to 3 just above, so this block always runs.
         If TI = 3 Then '/ POLOS ESTIMADOS CÍRCULOS DE 24
@@ -495,8 +506,12 @@ Public Class ArthAng
 
                         NMAX = NMAX + 1
 
-                        ReDim Preserve A(NMAX)
-                        ReDim Preserve D(NMAX)
+                        ' The arrays only grow: D keeps an entry for every kept attitude, which
+                        ' calculartensores reads with ELin.
+                        If NMAX > UBound(A) Then
+                            ReDim Preserve A(NMAX)
+                            ReDim Preserve D(NMAX)
+                        End If
 
                         ' I1 is 5, so the grid indices turn back into degrees. The same clamping
                         ' to 1..89 as in ler_dados is then applied.
@@ -940,8 +955,8 @@ Public Class ArthAng
             VX += P2
         Else
             VX += Math.Atan(BI / AI)
-            WX = FNASN(NI)
         End If
+        WX = FNASN(NI)
     End Sub
 
 #Region "Conversões"

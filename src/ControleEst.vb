@@ -162,6 +162,7 @@ erro:
         ReDim Intervalos(Convert.ToInt32(numintervalos.Text) + 1, 1)
         ReDim IntervalosCores(Convert.ToInt32(numintervalos.Text) + 1)
         maiornumero = 0
+        maiornumero2 = 0
 
         VScrollBar1.Value = 0
         ' Twelve rows fit in the frame; each further row adds 17 px.
@@ -197,12 +198,12 @@ erro:
                 With item
                     If planos.Checked = True Then
                         If .SubItems(2).Text = Split(Strings(4), ";")(0) Then
-                            CalcularPorcentagem(0, .Text, .SubItems(1).Text, Dados.ListView1.Items.Count)
+                            CalcularPorcentagem(0, .Text, .SubItems(1).Text, Dados.ListView1.SelectedItems.Count)
                         End If
                     End If
                     If lineamentos.Checked = True Then
                         If .SubItems(2).Text = Split(Strings(4), ";")(1) Then
-                            CalcularPorcentagem(1, .Text, .SubItems(1).Text, Dados.ListView1.Items.Count)
+                            CalcularPorcentagem(1, .Text, .SubItems(1).Text, Dados.ListView1.SelectedItems.Count)
                         End If
                     End If
                 End With
@@ -229,12 +230,13 @@ erro:
             Intervalos(d, 0) = CDbl(TextBox1.Text) + d * (Convert.ToDouble(maxlim - TextBox1.Text)) / (Convert.ToInt32(numintervalos.Text))
             ' The same bounds rescaled by maiornumero2 / maiornumero into the units of slot 1,
             ' which is what the drawing compares against.
-            Intervalos(d, 1) = ((CDbl(TextBox1.Text) * maiornumero2 / maiornumero) + d * (Convert.ToDouble(maiornumero2 - (TextBox1.Text * maiornumero2 / maiornumero))) / (Convert.ToInt32(numintervalos.Text)))
+            Intervalos(d, 1) = ((CDbl(TextBox1.Text) * maiornumero2 / maiornumero) + d * (Convert.ToDouble(maxlim * maiornumero2 / maiornumero - (TextBox1.Text * maiornumero2 / maiornumero))) / (Convert.ToInt32(numintervalos.Text)))
         Next
         For k As Integer = 0 To Convert.ToInt32(numintervalos.Text) - 1
             ' Linear blend from coresq (k = 0) to cordir (k = n − 1). Example: white to black with
-            ' n = 10 gives a channel value at k = 3 of 255 − 255 · 3/9 = 170.
-            IntervalosCores(k) = Color.FromArgb(255, coresq.R + (cordir.R * k / (Convert.ToInt32(numintervalos.Text - 1))) - (coresq.R * k / (Convert.ToInt32(numintervalos.Text - 1))), coresq.G + (cordir.G * k / (Convert.ToInt32(numintervalos.Text - 1))) - (coresq.G * k / (Convert.ToInt32(numintervalos.Text - 1))), coresq.B + (cordir.B * k / (Convert.ToInt32(numintervalos.Text - 1))) - (coresq.B * k / (Convert.ToInt32(numintervalos.Text - 1))))
+            ' n = 10 gives a channel value at k = 3 of 255 − 255 · 3/9 = 170. A single interval
+            ' takes coresq.
+            IntervalosCores(k) = Color.FromArgb(255, coresq.R + (cordir.R * k / Math.Max(1, Convert.ToInt32(numintervalos.Text - 1))) - (coresq.R * k / Math.Max(1, Convert.ToInt32(numintervalos.Text - 1))), coresq.G + (cordir.G * k / Math.Max(1, Convert.ToInt32(numintervalos.Text - 1))) - (coresq.G * k / Math.Max(1, Convert.ToInt32(numintervalos.Text - 1))), coresq.B + (cordir.B * k / Math.Max(1, Convert.ToInt32(numintervalos.Text - 1))) - (coresq.B * k / Math.Max(1, Convert.ToInt32(numintervalos.Text - 1))))
             If Convert.ToInt32(numintervalos.Text) - 1 = k Then
                 ' Only a value whose first character is a digit replaces the computed bound.
                 If TextBox2.Text.Substring(0, 1) Like "#" Then
@@ -290,8 +292,9 @@ erro:
             VScrollBar1.Maximum = (numintervalos.Text - 12) * 17 - 6
         End If
 
-        ' 100 / Items.Count is the percentage one datum adds to each node it reaches.
-        TextBox3.Text = String.Format(Replace(Strings(2), "{newline}", vbNewLine), Math.Round(100 / Dados.ListView1.Items.Count, 2), Math.Round(maiornumero, 2))
+        ' 100 / the number of items counted from is the percentage one datum adds to each node it
+        ' reaches.
+        TextBox3.Text = String.Format(Replace(Strings(2), "{newline}", vbNewLine), Math.Round(100 / If(itenssel.Checked, Dados.ListView1.SelectedItems.Count, Dados.ListView1.Items.Count), 2), Math.Round(maiornumero, 2))
         Diagrama.PictureBox1.Image = bmp
         Button5.Enabled = True
         Geral.ToolStripProgressBar1.Value = 0
@@ -324,8 +327,8 @@ erro:
             For i2 As Double = 0 To 90 Step 0.5
                 ' Spherical law of cosines: the angle between the node and the datum, with both
                 ' angles measured from the centre of the net. Rounding can push the argument just
-                ' past 1, which gives NaN; NaN fails the test below, so that node is skipped.
-                w = Math.Acos(Math.Sin(i2 * pi / 180) * Math.Sin(mergulho * pi / 180) * Math.Cos((i - rumo) * pi / 180) + Math.Cos(i2 * pi / 180) * Math.Cos(mergulho * pi / 180))
+                ' past 1, so it is kept at 1 and the node on the datum counts.
+                w = Math.Acos(Math.Min(1, Math.Sin(i2 * pi / 180) * Math.Sin(mergulho * pi / 180) * Math.Cos((i - rumo) * pi / 180) + Math.Cos(i2 * pi / 180) * Math.Cos(mergulho * pi / 180)))
 
                 If w <= RA Then
                     ' Multiplying the half-degree steps by 2 gives exact integer indices 0–720 and

@@ -168,12 +168,15 @@ Public Class Conversor
 
                 auxrum = 360 - auxrum
             End If
-            auxmer = GetChar(coord(1), 1) + GetChar(coord(1), 2)
+            ' The dip is the dip part less its letters, so "5se" gives "5".
+            auxmer = Replace(coord(1), rummer, "")
         ElseIf aux = 1 Then
             aux2 = ""
             coord = Split(atitude, "/")
             ' Fixed character positions need exactly "n30e/20se": a two-digit angle and a
-            ' two-digit dip, each followed by two letters.
+            ' two-digit dip, each followed by two letters. One-digit ones get their zero first.
+            If coord(0).Length = 3 Then coord(0) = GetChar(coord(0), 1) & "0" & Mid(coord(0), 2)
+            If coord(1).Length = 3 Then coord(1) = "0" & coord(1)
             rumrum = GetChar(coord(0), 1) + GetChar(coord(0), 4)
             rummer = GetChar(coord(1), 3) + GetChar(coord(1), 4)
             auxrum = GetChar(coord(0), 2) + GetChar(coord(0), 3)
@@ -267,7 +270,8 @@ Public Class Conversor
             'a colocar para formato 1
         ElseIf tiposaida = 1 Then
 
-            If Len(auxrum) = 1 Then
+            ' auxrum may hold a number, whose Len is its size in bytes, so its text is measured.
+            If Len(CStr(auxrum)) = 1 Then
                 auxrum = "0" & auxrum
             End If
             If Len(auxmer) = 1 Then

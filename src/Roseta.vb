@@ -5,7 +5,7 @@ Public Class Roseta
     Dim bmp As Bitmap
     Dim Gr As Graphics
     Dim Path As Drawing2D.GraphicsPath
-    Dim div As Integer
+    Dim div As Single
 
     Public Strings As String()
 
@@ -163,10 +163,9 @@ proximo:
             Next
         End If
 
-        ' Pixels per counted item, rounded to an integer. With R=200, i=50 and a limit of 100,
-        ' this gives 4, so a sector holding the limit percentage reaches the circle. It needs at
-        ' least one counted item.
-        div = Convert.ToInt16(Geral.R / i * 100 / Convert.ToSingle(txtMaxIntervalo.Text))
+        ' Pixels per counted item. With R=200, i=50 and a limit of 100, this gives 4, so a sector
+        ' holding the limit percentage reaches the circle. With no counted item no petal is drawn.
+        div = Geral.R / i * 100 / Convert.ToSingle(txtMaxIntervalo.Text)
 
         ' Clears the diagram first so that the rose does not draw over earlier plots.
         Geral.tbApagar_Click(New Object, New EventArgs)

@@ -81,6 +81,88 @@ Public Class AnalysisTests
     End Sub
 
     <Fact>
+    Public Sub RoseOfManyLineationsKeepsItsScaleAndOfNoneDrawsNoPetal()
+        Session.Run(
+            Sub()
+                OpenProject(Enumerable.Repeat("010/20/L", 400).Concat({"100/40/P"}).ToArray())
+                Forms.Geral.tbRoseta.PerformClick()
+                ' 400 of 401 lineations, half a pixel each, reach the rim.
+                DrawLineationRose()
+                Assert.True(NetShows(RosePoint(15, 180), Color.SkyBlue))
+                ' The one selected row is no lineation: no petal.
+                Forms.Dados.ListView1.Items(400).Selected = True
+                Forms.Roseta.itenssel.Checked = True
+                Forms.Roseta.Button5.PerformClick()
+                Assert.False(NetShows(RosePoint(15, 180), Color.SkyBlue))
+            End Sub)
+    End Sub
+
+    ''' <summary>Counts the net's grey pixels that the contouring coloured dark.</summary>
+    Private Shared Function DarkPixels() As Integer
+        Dim net = CType(Forms.Diagrama.PictureBox1.Image, Bitmap)
+        Dim n = 0
+        For x = 0 To net.Width - 1
+            For y = 30 To net.Height - 1
+                Dim c = net.GetPixel(x, y)
+                If c.R < 100 AndAlso c.R > 0 AndAlso c.R = c.G AndAlso c.G = c.B Then n += 1
+            Next
+        Next
+        Return n
+    End Function
+
+    ''' <summary>Counts the planes of the table with the limits given, on a cleared net.</summary>
+    Private Shared Sub Count(minimum As String, maximum As String, Optional intervals As String = "10")
+        Forms.Geral.tbApagar.PerformClick()
+        With Forms.ControleEst
+            .lineamentos.Checked = False
+            .TextBox1.Text = minimum
+            .TextBox2.Text = maximum
+            .numintervalos.Text = intervals
+            .Button5.PerformClick()
+        End With
+    End Sub
+
+    <Fact>
+    Public Sub ContouringCountsTheSelectedItemsAndEachRunAfresh()
+        Dim fresh = 0
+        Session.Run(
+            Sub()
+                OpenProject("090/60/P", "270/30/P")
+                Forms.Geral.tbEstatistica.PerformClick()
+                Count("0.01", "50")
+                fresh = DarkPixels()
+            End Sub)
+        Session.Run(
+            Sub()
+                OpenProject("090/60/P", "090/60/P", "090/60/P", "270/30/P")
+                Forms.Geral.tbEstatistica.PerformClick()
+                Count("0.01", "75")
+                ' Two of the four rows selected: each datum adds half.
+                Forms.Dados.ListView1.Items(0).Selected = True
+                Forms.Dados.ListView1.Items(3).Selected = True
+                Forms.ControleEst.itenssel.Checked = True
+                Count("0.01", "50")
+                Assert.Equal("Each datum adds 50%." & vbNewLine & "Highest density: 50%.", Forms.ControleEst.TextBox3.Text)
+                Assert.Equal(fresh, DarkPixels())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ContouringDrawsToTheUsersMaximumWithAnyNumberOfIntervals()
+        Session.Run(
+            Sub()
+                OpenProject("090/60/P", "090/60/P", "270/30/P")
+                Forms.Geral.tbEstatistica.PerformClick()
+                Count("0.01", "66.67")
+                Dim toTheData = DarkPixels()
+                Count("0.01", "200")
+                Assert.True(DarkPixels() < toTheData)
+                Count("0.01", "66.67", "1")
+                Assert.True(Forms.ControleEst.Button5.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ContouringGivesTheHighestPercentageAndTheLegend()
         Session.Run(
             Sub()
@@ -113,6 +195,27 @@ Public Class AnalysisTests
                     .AdicionarOsDadosAoProjetoToolStripMenuItem.PerformClick()
                 End With
                 Assert.Equal({"120/20/Plane/255, 0, 0, 0"}, Rows())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConverterReadsAndWritesOneDigitAnglesAndDips()
+        Session.Run(
+            Sub()
+                Forms.Geral.mnuNovo.PerformClick()
+                Forms.Geral.mnuConversor.PerformClick()
+                With Forms.Conversor
+                    For Each reading In {"N030/5SE", "N005/20SE", "N5E/5SE"}
+                        .TextBox1.Text = reading
+                        .Button2.PerformClick()
+                    Next
+                    .ListBox1.SelectedIndex = 1
+                    .Button1.PerformClick()
+                    Assert.Equal({"N30E/05SE", "N05E/20SE", "N5E/5SE"}, .ListView2.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
+                    .ListBox1.SelectedIndex = 2
+                    .Button1.PerformClick()
+                    Assert.Equal("095/05", .ListView2.Items(2).Text)
+                End With
             End Sub)
     End Sub
 
@@ -196,7 +299,7 @@ Public Class AnalysisTests
             For Each f In faultLines
                 Dim v = f.Split("/"c)
                 .txtazi.Text = v(0) : .txtmer.Text = v(1) : .txtazilin.Text = v(2) : .txtmerlin.Text = v(3)
-                .tsComboBox1.Text = "Normal"
+                .tsComboBox1.Text = If(v(4) = "I", "Reverse", "Normal")
                 .tsButton1.PerformClick()
             Next
         End With
@@ -210,6 +313,25 @@ Public Class AnalysisTests
                 Forms.ArthAng.btnArthaud.PerformClick()
                 Assert.Contains("Fewer than three attitudes: nothing was computed.", Forms.ArthAng.RichTextBox1.Text)
                 Assert.DoesNotMatch("t1: \d", Forms.ArthAng.RichTextBox1.Text)
+                ' Lineations that are their planes' dip lines turned over: every attitude is refused.
+                EnterFaults({"090/60/270/30/N", "045/50/225/40/N", "120/40/300/50/N"})
+                For Each method In {Forms.ArthAng.btnArthaud, Forms.ArthAng.btnAngelier}
+                    method.PerformClick()
+                    Assert.Contains("(120/40) refused: the plane and the lineation do not intersect.", Forms.ArthAng.RichTextBox1.Text)
+                    Assert.DoesNotMatch("t1: \d", Forms.ArthAng.RichTextBox1.Text)
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AngelierKeepsEveryAttitudeWhenItsMaximumIsAFractionOfAPercent()
+        Session.Run(
+            Sub()
+                ' Four of nine attitudes, 44.44%, meet in the densest cell.
+                EnterFaults({"084/55/084/55/I", "123/49/123/49/N", "186/35/186/35/N", "162/27/162/27/N", "324/49/324/49/N", "082/39/082/39/N", "053/43/053/43/N", "057/38/057/38/I", "100/37/100/37/I"})
+                Forms.ArthAng.btnAngelier.PerformClick()
+                Assert.Contains("Attitudes used: 9", Forms.ArthAng.RichTextBox1.Text)
+                Assert.Matches("  t3: \d+/\d+", Forms.ArthAng.RichTextBox1.Text)
             End Sub)
     End Sub
 
