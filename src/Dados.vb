@@ -217,7 +217,8 @@ Public Class Dados
             If (Me.txtMer2.Text <> Me.Merg.Text + " = " + Me.ListView1.SelectedItems(0).SubItems(1).Text) And (Me.txtMer2.Text <> Me.Merg.Text) And (Me.txtMer2.Text <> Me.Merg.Text + " = 00") Then
                 Me.ListView1.SelectedItems(i).SubItems(1).Text = Me.txtMer2.Text
             End If
-            If Me.txtTipo2.Text <> "" Then
+            ' A silver box shows its placeholder, not a choice.
+            If Me.txtTipo2.Text <> "" And Me.txtTipo2.ForeColor <> Color.Silver Then
                 Me.ListView1.SelectedItems(i).SubItems(2).Text = Me.txtTipo2.Text
             End If
             If Geral.is_ArthAng AndAlso Me.txtTipoLin2.Text <> "" Then
@@ -243,7 +244,7 @@ Public Class Dados
             ' It is cleared after use so later edits fall back to the named colours. On Error
             ' sends any failure in the lookup to defcor with corb already black, so black is the
             ' fallback.
-            If (Me.txtCor2.Text <> "") Or (Me.txtCor2.Tag <> "") Then
+            If (Me.txtCor2.Text <> "" And Me.txtCor2.ForeColor <> Color.Silver) Or (Me.txtCor2.Tag <> "") Then
                 Me.corb = Color.Black
                 On Error GoTo defcor
                 If (Me.txtCor2.Text = Split(strings(2), ";")(0)) And (Me.txtCor2.Tag = "") Then
@@ -276,11 +277,11 @@ defcor:
         Me.txtCor2.ForeColor = Color.Silver
         If Geral.is_ArthAng Then
             Me.txtAzilin2.Text = Me.ListView1.Columns(4).Text + " = 000"
-            Me.txtAzi2.ForeColor = Color.Silver
+            Me.txtAzilin2.ForeColor = Color.Silver
             Me.txtMerlin2.Text = Me.ListView1.Columns(5).Text + " = 00"
-            Me.txtMer2.ForeColor = Color.Silver
+            Me.txtMerlin2.ForeColor = Color.Silver
             Me.txtTipoLin2.Text = ""
-            Me.txtTipo2.ForeColor = Color.Silver
+            Me.txtTipoLin2.ForeColor = Color.Silver
         End If
 
     End Sub
@@ -343,12 +344,13 @@ defcor:
             .SubItems.Add(Cor.A & "," & Cor.R & "," & Cor.G & "," & Cor.B)
             .SubItems(3).ForeColor = Cor
             If Geral.is_ArthAng Then
-                If AziLin <> 361 Then
+                ' Compared as text, so the "---" and "--" placeholders pass through as they are.
+                If AziLin <> "361" Then
                     .SubItems.Add(AziLin)
                 Else
                     .SubItems.Add("---")
                 End If
-                If MerLin <> 91 Then
+                If MerLin <> "91" Then
                     .SubItems.Add(MerLin)
                 Else
                     .SubItems.Add("--")
@@ -456,7 +458,7 @@ defcor:
             If .Text = "" Then
                 .ForeColor = Color.Silver
                 .MaxLength = 20
-                .Text = Me.ListView1.Columns(5).Text + " = ---"
+                .Text = Me.ListView1.Columns(5).Text + " = --"
             End If
         End With
     End Sub

@@ -41,7 +41,9 @@ Public Class InserirDados
         For n = 0 To comandos.Count - 1 Step 1
             ' Runs of spaces are collapsed so they do not produce extra fields when the row is
             ' split.
-            comandos(n) = Replace(comandos(n), "  ", " ")
+            Do While InStr(comandos(n), "  ") > 0
+                comandos(n) = Replace(comandos(n), "  ", " ")
+            Loop
             comandos(n) = Replace(comandos(n), "   ", " ")
             ' Markers added to unreadable rows on an earlier click are stripped first, so the same
             ' rows can be corrected and inserted again.
@@ -96,8 +98,14 @@ Public Class InserirDados
                 End If
                 r = Split(cp(2), ",")
                 ' The colour is written as "R,G,B", for example "255,0,0"; each part must be an
-                ' integer from 0 to 255.
-                cor = Color.FromArgb(r(0), r(1), r(2))
+                ' integer from 0 to 255. Any other colour marks the row as unreadable.
+                Try
+                    cor = Color.FromArgb(r(0), r(1), r(2))
+                Catch
+                    comandos(n) = Strings(1) & comandos(n)
+                    err = True
+                    Continue For
+                End Try
                 Dados.Inserir(a(0), a(1), per, cor, "361", "91", Nothing)
             ElseIf cp.Count = 5 Then
                 r = Conversor.conv(2, cp(0), 1)
@@ -119,7 +127,13 @@ Public Class InserirDados
                     Continue For
                 End If
                 r = Split(cp(2), ",")
-                cor = Color.FromArgb(r(0), r(1), r(2))
+                Try
+                    cor = Color.FromArgb(r(0), r(1), r(2))
+                Catch
+                    comandos(n) = Strings(1) & comandos(n)
+                    err = True
+                    Continue For
+                End Try
                 r = Conversor.conv(2, cp(4), 1)
                 aplica = r(0)
                 r = Split(aplica, "/")
@@ -155,9 +169,11 @@ Public Class InserirDados
     Private Sub txtDados_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDados.KeyDown
         ' ao colar um texto com tab para separar as informaçoes, substitui o tab pela barra
         ' utilizado para copiar e colar do excel sem muito trabalho
+        ' The text box would paste only after this event, so the paste is done here: in each pasted
+        ' row the first tab becomes "/" and the others spaces.
         If e.Control = True And e.KeyCode = Keys.V Then
-            txtDados.Text = Replace(txtDados.Text, Chr(9), "/", 1, 1)
-            txtDados.Text = Replace(txtDados.Text, Chr(9), " ")
+            txtDados.SelectedText = Replace(System.Text.RegularExpressions.Regex.Replace(Clipboard.GetText(), "(?m)^([^\t\n]*)\t", "$1/"), Chr(9), " ")
+            e.SuppressKeyPress = True
         End If
     End Sub
 

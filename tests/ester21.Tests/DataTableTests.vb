@@ -50,7 +50,9 @@ Public Class DataTableTests
                 Select_(1)
                 Forms.Dados.txtAzi2.Text = "200"
                 Forms.Dados.txtMer2.Text = "33"
+                Raise(Forms.Dados, "txtTipo2_Gotfocus", EventArgs.Empty)
                 Forms.Dados.txtTipo2.Text = "Plane"
+                Raise(Forms.Dados, "txtCor2_Gotfocus", EventArgs.Empty)
                 Forms.Dados.txtCor2.SelectedIndex = 2
                 Forms.Dados.AlterarToolStripMenuItem.PerformClick()
                 Assert.Equal({"030/20/Lineation/255,0,0,0", "200/33/Plane/255,255,0,0"}, Rows())
@@ -135,6 +137,31 @@ Public Class DataTableTests
     End Sub
 
     <Fact>
+    Public Sub PlaceholdersLeftInTheBoxesAreNotTakenForValues()
+        Session.Run(
+            Sub()
+                OpenProject("120/45/P/255,255,0,0", "030/20/L/255,255,0,0")
+                Select_(0, 1)
+                For Each box In {"txtTipo2", "txtCor2"}
+                    Raise(Forms.Dados, box & "_Gotfocus", EventArgs.Empty)
+                    Raise(Forms.Dados, box & "_LostFocus", EventArgs.Empty)
+                Next
+                Forms.Dados.txtMer2.Text = "33"
+                Forms.Dados.AlterarToolStripMenuItem.PerformClick()
+                Assert.Equal({"120/33/Plane/255,255,0,0", "030/33/Lineation/255,255,0,0"}, Rows())
+                ' A fault entered with its lineation boxes left empty keeps their dashes.
+                Forms.Geral.NovoArthaudEAngelierToolStripMenuItem.PerformClick()
+                Forms.Geral.MétDeArthaudEAngelierToolStripMenuItem.PerformClick()
+                With Forms.ArthAng
+                    .txtazi.Text = "120" : .txtmer.Text = "45"
+                    .tsComboBox1.Text = "Normal"
+                    .tsButton1.PerformClick()
+                End With
+                Assert.Equal({"120/45/Plane/255,0,0,0/---/--/N"}, Rows())
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CustomColoursChangeValuesAndPasteKeepEveryColumn()
         Session.Run(
             Sub()
@@ -153,6 +180,7 @@ Public Class DataTableTests
                 Select_(0)
                 Expect(PickColour())
                 Forms.Dados.txtCor2.SelectedIndex = 4
+                Raise(Forms.Dados, "txtTipo2_Gotfocus", EventArgs.Empty)
                 Forms.Dados.txtTipo2.SelectedIndex = 1
                 Forms.Dados.AlterarToolStripMenuItem.PerformClick()
                 Assert.Equal("120/45/Lineation/" & picked, Rows()(0))
@@ -179,11 +207,17 @@ Public Class DataTableTests
                 Forms.Geral.mnufrminserir.PerformClick()
                 With Forms.InserirDados
                     Assert.True(.ClientRectangle.Contains(.Button1.Bounds))
-                    .txtDados.Text = "# rows" & vbLf & "120/45 p" & vbLf & "030/20 l" & vbLf & "200/30 q 255,0,0"
+                    .txtDados.Text = "# rows" & vbLf & "120/45   p" & vbLf & "030/20 l" & vbLf & "200/30 q 255,0,0" & vbLf & "210/40 p 255,0"
                     Expect(Reply(DialogResult.OK))
                     .Button1.PerformClick()
                     Assert.Equal({"120/45/Plane/255,0,0,0", "030/20/Lineation/255,0,0,0"}, Rows())
                     Assert.Contains(.Strings(1) & "200/30 q 255,0,0", .txtDados.Text)
+                    Assert.Contains(.Strings(1) & "210/40 p 255,0", .txtDados.Text)
+                    ' Ctrl+V pastes spreadsheet rows with each row's first tab turned into "/".
+                    Clipboard.SetText("300" & vbTab & "20" & vbTab & "p" & vbCrLf & "010" & vbTab & "5" & vbTab & "l")
+                    .txtDados.Select(.txtDados.TextLength, 0)
+                    Raise(Forms.InserirDados, "txtDados_KeyDown", New KeyEventArgs(Keys.V Or Keys.Control))
+                    Assert.EndsWith("300/20 p" & vbCrLf & "010/5 l", .txtDados.Text)
                 End With
             End Sub)
     End Sub
