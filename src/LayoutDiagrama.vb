@@ -627,8 +627,6 @@ erro:
         ' rebuilt here to match the size read from the file.
         Form1_Resize(New Object, New System.EventArgs)
         Form1_ResizeEnd(New Object, New System.EventArgs)
-        Geral.Abrirdlg.Filter = Geral.antes(0)
-        Geral.Abrirdlg.FileName = Geral.antes(1)
 
 
 erro:
@@ -638,7 +636,9 @@ erro:
         If Err.Number <> 0 Then
             MsgBox(Replace(Strings(2), "{newline}", vbCrLf))
         End If
-
+        ' The shared open dialog gets its filter and name back on both paths.
+        Geral.Abrirdlg.Filter = Geral.antes(0)
+        Geral.Abrirdlg.FileName = Geral.antes(1)
     End Sub
 
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsSalvarImagem.Click

@@ -25,12 +25,13 @@ Public Class ResizeableControl
         mControl2.Width = Control.Width + 6
         mControl2.Height = Control.Height + 6
         mControl2.BackColor = Color.Gray
-        mControl2.BringToFront()
         mControl2.Visible = True
         mControl2.Tag = Control.Tag
         mControl2.Text = Control.Text
         mControl2.Name = Control.Name + " b"
         LayoutDiagrama.Controls.Add(mControl2)
+        ' Only a frame on the form can come in front of the objects already there.
+        mControl2.BringToFront()
 
         mControl2.Controls.Add(Control)
         Control.Top = 3
@@ -97,25 +98,25 @@ Public Class ResizeableControl
                             ' edge stays put.
                             .Left += e.X
                             .Width -= e.X
-                            If pButton > 0 Then
+                            If pButton <> 0 Then
                                 .Height = Convert.ToInt32((.Width * 1) / proporcao)
                             End If
                         Case EdgeEnum.Right
                             ' This equals setting Width to e.X, the pointer's x inside the frame.
                             ' A frame 100 wide with the pointer at 120 becomes 120 wide.
                             .Width -= (.Width - e.X)
-                            If pButton > 0 Then
+                            If pButton <> 0 Then
                                 .Height = Convert.ToInt32((.Width * 1) / proporcao)
                             End If
                         Case EdgeEnum.Top
                             .Top += e.Y
                             .Height -= e.Y
-                            If pButton > 0 Then
+                            If pButton <> 0 Then
                                 .Width = Convert.ToInt32(.Height * proporcao)
                             End If
                         Case EdgeEnum.Bottom
                             .Height -= (.Height - e.Y)
-                            If pButton > 0 Then
+                            If pButton <> 0 Then
                                 .Width = Convert.ToInt32(.Height * proporcao)
                             End If
                     End Select

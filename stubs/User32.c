@@ -17,7 +17,8 @@ extern int XQueryKeymap(Display *display, char keys[32]);
 
 static Display *display;
 
-/* As Windows answers: the high bit set while the key is down, 0 otherwise. */
+/* As Windows answers: a SHORT with its high bit set while the key is down, 0 otherwise. Widened
+ * to the Integer the program declares, it is negative, -32768. */
 int GetAsyncKeyState(int vkey)
 {
     char keys[32];
@@ -31,5 +32,5 @@ int GetAsyncKeyState(int vkey)
         return 0;
     code = XKeysymToKeycode(display, XK_Control_L);
     XQueryKeymap(display, keys);
-    return (keys[code / 8] >> (code % 8)) & 1 ? 0x8000 : 0;
+    return (keys[code / 8] >> (code % 8)) & 1 ? (short)0x8000 : 0;
 }
