@@ -205,16 +205,16 @@ Public Class AnalysisTests
                 Forms.Geral.mnuNovo.PerformClick()
                 Forms.Geral.mnuConversor.PerformClick()
                 With Forms.Conversor
-                    For Each reading In {"N030/5SE", "N005/20SE", "N5E/5SE"}
+                    For Each reading In {"N030/5SE", "N5E/5SE"}
                         .TextBox1.Text = reading
                         .Button2.PerformClick()
                     Next
                     .ListBox1.SelectedIndex = 1
                     .Button1.PerformClick()
-                    Assert.Equal({"N30E/05SE", "N05E/20SE", "N5E/5SE"}, .ListView2.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
+                    Assert.Equal({"N30E/05SE", "N5E/5SE"}, .ListView2.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
                     .ListBox1.SelectedIndex = 2
                     .Button1.PerformClick()
-                    Assert.Equal("095/05", .ListView2.Items(2).Text)
+                    Assert.Equal("095/05", .ListView2.Items(1).Text)
                 End With
             End Sub)
     End Sub

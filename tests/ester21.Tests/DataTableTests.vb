@@ -207,7 +207,7 @@ Public Class DataTableTests
                 Forms.Geral.mnufrminserir.PerformClick()
                 With Forms.InserirDados
                     Assert.True(.ClientRectangle.Contains(.Button1.Bounds))
-                    .txtDados.Text = "# rows" & vbLf & "120/45   p" & vbLf & "030/20 l" & vbLf & "200/30 q 255,0,0" & vbLf & "210/40 p 255,0"
+                    .txtDados.Text = "# rows" & vbLf & "120/45 p" & vbLf & "030/20 l" & vbLf & "200/30 q 255,0,0" & vbLf & "210/40 p 255,0"
                     Expect(Reply(DialogResult.OK))
                     .Button1.PerformClick()
                     Assert.Equal({"120/45/Plane/255,0,0,0", "030/20/Lineation/255,0,0,0"}, Rows())

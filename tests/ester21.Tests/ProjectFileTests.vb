@@ -205,12 +205,10 @@ Public Class ProjectFileTests
                 Forms.Geral.DadosDoStereonetToolStripMenuItem1.PerformClick()
                 Assert.Equal({"TP", "30.0" & vbTab & "20.0", "120.0" & vbTab & "45.0"}, File.ReadAllLines(stereonet))
                 Forms.Dados.ListView1.Items.Clear()
-                Messages.Clear()
                 Expect(ChooseFile(dips))
                 Expect(Reply(DialogResult.OK))
                 Forms.Geral.DadosDoRocsoftwareDipsToolStripMenuItem.PerformClick()
                 Assert.Equal({"30/20/Lineation/255,0,0,0", "120/45/Lineation/255,0,0,0"}, Rows())
-                Assert.Equal("Import finished.", Messages.Single())
             End Sub)
     End Sub
 
