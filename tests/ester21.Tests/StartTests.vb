@@ -61,9 +61,12 @@ Public Class StartTests
         Dim start As New ProcessStartInfo("mono", """" & IOPath.Combine(AppDomain.CurrentDomain.BaseDirectory, "ester21.exe") & """") With {.UseShellExecute = False, .RedirectStandardError = True}
         start.EnvironmentVariables("XDG_CONFIG_HOME") = appData
         Using program = Process.Start(start)
-            ' The user presses Enter on the message.
-            Xdotool("search --sync --onlyvisible --name ""^ester21$"" windowfocus --sync key Return")
-            Assert.True(program.WaitForExit(30000), "the program did not end")
+            ' The user presses Enter on the message and lets it go once the program has ended: a
+            ' release sent to the closed window is lost, and the held key would repeat into later tests.
+            Xdotool("search --sync --onlyvisible --name ""^ester21$"" windowfocus --sync keydown Return")
+            Dim ended = program.WaitForExit(30000)
+            Xdotool("keyup Return")
+            Assert.True(ended, "the program did not end")
             ' Mono may note that Xlib lacks locale modifiers; the program itself writes nothing.
             Assert.DoesNotContain("Exception", program.StandardError.ReadToEnd())
             Assert.Equal(0, program.ExitCode)
