@@ -42,11 +42,12 @@ Public Class Dados
     Private Sub ConversorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Conversor.Show()
     End Sub
-    Private Sub txtCor2_Gotfocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCor2.GotFocus
+    ' Opening the list counts as focus too: under Mono a click on these boxes in the menu raises no GotFocus.
+    Private Sub txtCor2_Gotfocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCor2.GotFocus, txtCor2.DropDown
         Me.txtCor2.ForeColor = Color.Black
         Me.txtCor2.SelectedIndex = -1
     End Sub
-    Private Sub txtTipo2_Gotfocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTipo2.GotFocus
+    Private Sub txtTipo2_Gotfocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTipo2.GotFocus, txtTipo2.DropDown
         Me.txtTipo2.ForeColor = Color.Black
         Me.txtTipo2.SelectedIndex = -1
     End Sub

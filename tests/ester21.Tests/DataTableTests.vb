@@ -7,6 +7,13 @@ Public Class DataTableTests
         Next
     End Sub
 
+    ''' <summary>Clicks a box of the Change values menu: under Mono the click opens its list and gives it no focus.</summary>
+    Private Shared Sub Click(box As ToolStripComboBox)
+        Mouse(box.ComboBox, "OnMouseDown", 5, 5, MouseButtons.Left)
+        Assert.True(box.DroppedDown)
+        box.DroppedDown = False
+    End Sub
+
     <Fact>
     Public Sub ToolBarEntryAddsRowsWithTheChosenTypeAndColour()
         Session.Run(
@@ -50,9 +57,9 @@ Public Class DataTableTests
                 Select_(1)
                 Forms.Dados.txtAzi2.Text = "200"
                 Forms.Dados.txtMer2.Text = "33"
-                Raise(Forms.Dados, "txtTipo2_Gotfocus", EventArgs.Empty)
+                Click(Forms.Dados.txtTipo2)
                 Forms.Dados.txtTipo2.Text = "Plane"
-                Raise(Forms.Dados, "txtCor2_Gotfocus", EventArgs.Empty)
+                Click(Forms.Dados.txtCor2)
                 Forms.Dados.txtCor2.SelectedIndex = 2
                 Forms.Dados.AlterarToolStripMenuItem.PerformClick()
                 Assert.Equal({"030/20/Lineation/255,0,0,0", "200/33/Plane/255,255,0,0"}, Rows())
@@ -180,7 +187,7 @@ Public Class DataTableTests
                 Select_(0)
                 Expect(PickColour())
                 Forms.Dados.txtCor2.SelectedIndex = 4
-                Raise(Forms.Dados, "txtTipo2_Gotfocus", EventArgs.Empty)
+                Click(Forms.Dados.txtTipo2)
                 Forms.Dados.txtTipo2.SelectedIndex = 1
                 Forms.Dados.AlterarToolStripMenuItem.PerformClick()
                 Assert.Equal("120/45/Lineation/" & picked, Rows()(0))
