@@ -89,7 +89,6 @@ Module Funcoes
         arq.write(Geral.Width & ";" & Geral.Height & ";" & Geral.Top & ";" & Geral.Left & vbNewLine)
         For i = 0 To 9
             With Geral.mnuArquivosRecentes.DropDownItems(i)
-                var_teste = Geral.mnuArquivosRecentes.DropDownItems(i)
                 If Not .Text = "<" & Geral.Strings(6) & ">" Then
                     arq.write(.Text & "*" & .ToolTipText & "*" & .Tag(0) & "*" & .Tag(1) & vbNewLine)
                 Else
@@ -696,7 +695,6 @@ err2:
         formulario.Strings = Stringsaux
     End Sub
     Dim aux() As String
-    Dim var_teste As ToolStripDropDownItem
     Dim dditem As ToolStripMenuItem
     Dim idioma As String
     Dim forms() As Form
