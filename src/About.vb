@@ -2,7 +2,7 @@ Public Class About
 
     Public Strings() As String
 
-    Public Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Public Sub About_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LabelProductName.Text = My.Application.Info.ProductName
         LabelVersion.Text = My.Application.Info.Version.ToString
         LabelCopyright.Text = My.Application.Info.Copyright

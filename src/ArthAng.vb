@@ -198,7 +198,7 @@ Public Class ArthAng
         End With
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsButton1.Click
+    Private Sub tsButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsButton1.Click
         Select Case tsComboBox1.Text
             ' The order of the entries in Strings(9) fixes the code letters N, I, S, D and x. Text
             ' that matches none of them leaves Geral.TipoFalha unchanged.
@@ -227,32 +227,32 @@ Public Class ArthAng
     ''' <summary>
     ''' Pressing Enter in the type list does the same as the insert button.
     ''' </summary>
-    Private Sub ToolStripComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tsComboBox1.KeyDown
+    Private Sub tsComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tsComboBox1.KeyDown
         If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Return Then
-            Call ToolStripButton1_Click(sender, e)
+            Call tsButton1_Click(sender, e)
         End If
     End Sub
 #End Region
 
 #Region "Botões de Opções"
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArthaud.Click
+    Private Sub btnArthaud_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnArthaud.Click
         ler_dados()
         Arthaud_principal()
         montar_relatorio()
     End Sub
 
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAngelier.Click
+    Private Sub btnAngelier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAngelier.Click
         ler_dados()
         Angelier_principal()
         montar_relatorio()
     End Sub
 
     ''' <summary>
-    ''' Planes are drawn with mode 2 here and mode 0 in Button5_Click_1; lineations always use mode
+    ''' Planes are drawn with mode 2 here and mode 0 in Button5_Click; lineations always use mode
     ''' 1.
     ''' </summary>
-    Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ler_dados()
 
         relatorio(0) = A.Length
@@ -269,7 +269,7 @@ Public Class ArthAng
         Next
     End Sub
 
-    Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         ler_dados()
 
         relatorio(0) = A.Length
@@ -1003,7 +1003,7 @@ Public Class ArthAng
     ''' <summary>
     ''' The dialog is pre-set to the current colour, so Cancel leaves the label unchanged.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cort1.Click
+    Private Sub cort1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cort1.Click
         With ColorDialog2
             .Color = Label1.BackColor
             .ShowDialog()
@@ -1014,7 +1014,7 @@ Public Class ArthAng
         End With
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cort2.Click
+    Private Sub cort2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cort2.Click
         With ColorDialog2
             .Color = Label2.BackColor
             .ShowDialog()
@@ -1025,7 +1025,7 @@ Public Class ArthAng
         End With
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cort3.Click
+    Private Sub cort3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cort3.Click
         With ColorDialog2
             .Color = Label3.BackColor
             .ShowDialog()

@@ -46,7 +46,7 @@ Public Class ControleEst
     Public maxlim, minlim As Double
     Public pontomaior As String
     Public parcial As Double = 0
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncoresq.Click
+    Private Sub btncoresq_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncoresq.Click
         ColorDialog1.Color = coresq
         ColorDialog1.ShowDialog()
         On Error GoTo erro

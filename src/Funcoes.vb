@@ -747,7 +747,7 @@ err2:
             For i = 0 To 9
                 If Geral.mnuArquivosRecentes.DropDownItems(i).ToolTipText = "" Then Geral.mnuArquivosRecentes.DropDownItems(i).Text = "<" & Geral.Strings(6) & ">"
             Next
-            About.AboutBox1_Load(New Object, New EventArgs)
+            About.About_Load(New Object, New EventArgs)
             ArthAng.ArthAng_Load(New Object, New EventArgs)
             ControleEst.ControleEst_Load(New Object, New EventArgs)
             Conversor.Conversor_Load(New Object, New EventArgs)
@@ -755,7 +755,7 @@ err2:
             Diagrama.Diagrama_Load(New Object, New EventArgs)
             Geral.Geral_Load(New Object, New EventArgs)
             InserirDados.InserirDados_Load(New Object, New EventArgs)
-            LayoutDiagrama.LayoutDiagram_Load(New Object, New EventArgs)
+            LayoutDiagrama.LayoutDiagrama_Load(New Object, New EventArgs)
             Roseta.Roseta_Load(New Object, New EventArgs)
             Rotacao.Rotacao_Load(New Object, New EventArgs)
         End If

@@ -364,7 +364,7 @@ Er:
         Exportar_dados(vbTab)
     End Sub
 
-    Private Sub mnuWulff_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSchmidt.Click
+    Private Sub mnuSchmidt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSchmidt.Click
         trocarDiagrama("Schmidt")
     End Sub
 

@@ -4,7 +4,7 @@ Partial Public Class Geral
 
     Private Sub tbLineacoes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbLineacoes.Click
         ' Any failure while drawing is reported through tratarerro.
-        On Error GoTo L0
+        On Error GoTo erro
         ' Lineations use drawing mode 1 on Schmidt and mode 6 on Tangente. With any other
         ' TipoDiagrama, including the empty value before the first trocarDiagrama call, nothing is
         ' drawn.
@@ -49,7 +49,7 @@ Partial Public Class Geral
         End If
         Exit Sub
 
-L0:
+erro:
         tratarerro(Err)
     End Sub
 
@@ -60,7 +60,7 @@ L0:
         If TipoDiagrama = "Tangente" Then
             trocarDiagrama("Schmidt")
         End If
-        On Error GoTo L0
+        On Error GoTo erro
         With Dados.ListView1
             If .SelectedItems.Count = 0 Then
                 For i = 0 To .Items.Count - 1
@@ -80,7 +80,7 @@ L0:
         End With
         Exit Sub
 ' Errors after the switch are reported, as in tbLineacoes_Click.
-L0:
+erro:
         tratarerro(Err)
     End Sub
 
@@ -179,7 +179,7 @@ L0:
 
     Public Sub mnuInserir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs, Optional ByVal Azi As String = "000", Optional ByVal Mer As String = "00", Optional ByVal cor As String = "Preto", Optional ByVal tipo As String = "Plano") Handles mnuinserir.Click
         corb = Color.Black
-        On Error GoTo L0
+        On Error GoTo erro
 
         ' Each preset branch also requires an empty Tag, so a colour name stored in Tag wins even
         ' when the box text matches a preset. The first four entries of Strings(2) map to black,
@@ -210,7 +210,7 @@ L0:
         txtazi.Focus()
 
         Exit Sub
-L0:
+erro:
         tratarerro(Err)
     End Sub
 

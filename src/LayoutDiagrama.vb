@@ -46,7 +46,7 @@ Public Class LayoutDiagrama
         End If
     End Sub
 
-    Public Sub LayoutDiagram_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Public Sub LayoutDiagrama_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '===============configurações para picture box===================
         PictureBox1.Width = Me.Width - 16
@@ -80,7 +80,7 @@ Public Class LayoutDiagrama
             format_fonts.Items.Add(oFamily.Name)
         Next
     End Sub
-    Private Sub ImagemToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsInserirDiagrama.Click
+    Private Sub tsInserirDiagrama_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsInserirDiagrama.Click
         'o programa insere na tela de layout uma imagem equivalente ao diagrama criado
 
         Pic = New PictureBox
@@ -119,13 +119,13 @@ Public Class LayoutDiagrama
         nobj = nobj + 1
     End Sub
 
-    Private Sub Form1_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub LayoutDiagrama_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         'ao redimensionar a tela, a picture box também é redimensionada
         PictureBox1.Width = Me.Width - 16
         PictureBox1.Height = Me.Height - 60
     End Sub
 
-    Private Sub Form1_ResizeEnd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.ResizeEnd
+    Private Sub LayoutDiagrama_ResizeEnd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.ResizeEnd
         'a imagem assume as novas medidas
         If editavel = True Then
             PictureBox1.Image = New Bitmap(Me.Width - 16, Me.Height - 60)
@@ -373,7 +373,7 @@ Public Class LayoutDiagrama
         Me.Controls.RemoveByKey(controleativo)
     End Sub
 
-    Private Sub RetornaraoeditorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsRetornareditor.Click
+    Private Sub tsRetornareditor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsRetornareditor.Click
         'coloca de volta o modo editável - os controles de imagem são exibidos
         '===============================
 
@@ -401,14 +401,14 @@ Public Class LayoutDiagrama
         ' Setting sizes in code does not raise ResizeEnd, so both handlers are called directly.
         ' With editavel True again, ResizeEnd replaces the composed picture with a blank white
         ' canvas.
-        Form1_Resize(sender, e)
-        Form1_ResizeEnd(sender, e)
+        LayoutDiagrama_Resize(sender, e)
+        LayoutDiagrama_ResizeEnd(sender, e)
         tsRetornareditor.Enabled = False
         mnulaySalvar.Enabled = True
         tsSalvarImagem.Enabled = False
     End Sub
 
-    Private Sub SalvarLayoutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsSalvarLayout.Click
+    Private Sub tsSalvarLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsSalvarLayout.Click
         'salva o layout para uso futuro (grava os itens separados por ¢)
 
         'o texto dos objetos é guardado criptografado
@@ -509,7 +509,7 @@ erro:
     End Sub
 
 
-    Private Sub CarregarLayoutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsCarregarLayout.Click
+    Private Sub tsCarregarLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsCarregarLayout.Click
         'carrega o layout do usuario, criando objetos no formato de imagem
         On Error GoTo erro
         arq = Nothing
@@ -536,7 +536,7 @@ erro:
                 ' control is kept 6 pixels smaller than the container, the 3-pixel inset used when
                 ' composing.
                 If aux(0) = "diagrama" Then
-                    ImagemToolStripMenuItem_Click(sender, e)
+                    tsInserirDiagrama_Click(sender, e)
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Width = aux(1)
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Width = aux(1) - 6
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Height = aux(2)
@@ -545,7 +545,7 @@ erro:
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Left = aux(4)
                 End If
                 If aux(0) = "legenda_estat" Then
-                    ContagemEstatísticaToolStripMenuItem_Click(sender, e)
+                    tsLegendaContEst_Click(sender, e)
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Width = aux(1)
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Width = aux(1) - 6
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Height = aux(2)
@@ -557,7 +557,7 @@ erro:
                     ' The stored number converts straight back to FontStyle, so 5 restores bold
                     ' and underline.
                     fstyle = aux(10)
-                    EmBrancoToolStripMenuItem_Click(sender, e)
+                    tsTextoEmBranco_Click(sender, e)
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Width = aux(1)
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Width = aux(1) - 6
                     Me.Controls(Me.Controls.IndexOfKey(controleativo)).Top = aux(3)
@@ -580,7 +580,7 @@ erro:
                 Else
                     If aux(0) = "texto_arthang" Then
                         fstyle = aux(10)
-                        ArthaudEAngelierToolStripMenuItem_Click(sender, e)
+                        tsTextoArthAng_Click(sender, e)
                         Me.Controls(Me.Controls.IndexOfKey(controleativo)).Width = aux(1)
                         Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Width = aux(1) - 6
                         Me.Controls(Me.Controls.IndexOfKey(controleativo)).Top = aux(3)
@@ -600,7 +600,7 @@ erro:
                     Else
                         If aux(0) = "texto_contagem" Then
                             fstyle = aux(10)
-                            ContagemEstatísticaToolStripMenuItem1_Click(sender, e)
+                            tsTextoContEst_Click(sender, e)
                             Me.Controls(Me.Controls.IndexOfKey(controleativo)).Width = aux(1)
                             Me.Controls(Me.Controls.IndexOfKey(controleativo)).Controls(0).Width = aux(1) - 6
                             Me.Controls(Me.Controls.IndexOfKey(controleativo)).Top = aux(3)
@@ -625,8 +625,8 @@ erro:
         End If
         ' Changing Height and Width in code does not raise ResizeEnd, so the canvas is resized and
         ' rebuilt here to match the size read from the file.
-        Form1_Resize(New Object, New System.EventArgs)
-        Form1_ResizeEnd(New Object, New System.EventArgs)
+        LayoutDiagrama_Resize(New Object, New System.EventArgs)
+        LayoutDiagrama_ResizeEnd(New Object, New System.EventArgs)
 
 
 erro:
@@ -641,7 +641,7 @@ erro:
         Geral.Abrirdlg.FileName = Geral.antes(1)
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsSalvarImagem.Click
+    Private Sub tsSalvarImagem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsSalvarImagem.Click
         'salva a imagem final no formato escolhido pela extensão do arquivo
         On Error GoTo erro
         With Geral
@@ -717,7 +717,7 @@ erro:
     ''' Same steps as inserting a diagram, but the picture comes from ControleEst.PictureBox3 and
     ''' the object is tagged "legenda_estat".
     ''' </summary>
-    Private Sub ContagemEstatísticaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsLegendaContEst.Click
+    Private Sub tsLegendaContEst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsLegendaContEst.Click
         Pic = New PictureBox
         bmp = New Bitmap(ControleEst.PictureBox3.Image.Width, ControleEst.PictureBox3.Image.Height)
         gr = Graphics.FromImage(bmp)
@@ -746,7 +746,7 @@ erro:
     ''' Text boxes start with a single border, a white background and 10-point Arial, centred on the
     ''' canvas. The three text handlers differ only in initial text, tag and size.
     ''' </summary>
-    Private Sub ArthaudEAngelierToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsTextoArthAng.Click
+    Private Sub tsTextoArthAng_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsTextoArthAng.Click
         txt = New RichTextBox
         txt.BackColor = Color.White
         txt.BorderStyle = System.Windows.Forms.BorderStyle.None
@@ -775,7 +775,7 @@ erro:
     End Sub
 
 
-    Private Sub ContagemEstatísticaToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsTextoContEst.Click
+    Private Sub tsTextoContEst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsTextoContEst.Click
         txt = New RichTextBox
         txt.BackColor = Color.White
         txt.BorderStyle = System.Windows.Forms.BorderStyle.None
@@ -803,7 +803,7 @@ erro:
         nobj = nobj + 1
     End Sub
 
-    Private Sub EmBrancoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsTextoEmBranco.Click
+    Private Sub tsTextoEmBranco_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsTextoEmBranco.Click
         txt = New RichTextBox
         txt.BackColor = Color.White
         txt.BorderStyle = System.Windows.Forms.BorderStyle.None
