@@ -23,8 +23,8 @@ Public Class Diagrama
         gr.FillRectangle(Brushes.White, 0, 0, bmp.Width + 1, bmp.Height + 1)
         gr.DrawString(Me.Strings(1), Me.Font, Brushes.LightGray, New Point(Me.Width / 2 - 140, Me.Height / 2 - 60))
         PictureBox1.Image = bmp
-        Geral.X0 = CInt(PictureBox1.Image.Width / 2)
-        Geral.Y0 = CInt(PictureBox1.Image.Height / 2 + 10)
+        Geral.X0 = PictureBox1.Image.Width / 2
+        Geral.Y0 = PictureBox1.Image.Height / 2 + 10
 
         tooltip = New ToolTip
         tooltip.InitialDelay = 0

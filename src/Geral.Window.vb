@@ -90,10 +90,10 @@ Partial Public Class Geral
         With Diagrama
             ' The diagram form is sized from R with fixed margins. For example, R = 200 gives a
             ' 506 x 540 form holding a 500 x 512 picture box.
-            .Width = CInt(2 * R + 106)
-            .Height = CInt(2 * R + 140)
-            .PictureBox1.Width = CInt(2 * R + 100)
-            .PictureBox1.Height = CInt(2 * R + 112)
+            .Width = 2 * R + 106
+            .Height = 2 * R + 140
+            .PictureBox1.Width = 2 * R + 100
+            .PictureBox1.Height = 2 * R + 112
         End With
 
         tooltip = New ToolTip()
