@@ -762,7 +762,6 @@ err2:
     End Sub
     Function GetControlByName(ByVal Name As String, ByVal CurrentForm As Form) As Object
         Dim tmpField As System.Reflection.FieldInfo
-        Dim returnControl As System.ComponentModel.Component
         tmpField = CurrentForm.GetType().GetField("_" & Name, System.Reflection.BindingFlags.Public Or _
            System.Reflection.BindingFlags.NonPublic Or _
            System.Reflection.BindingFlags.Instance Or _
@@ -770,8 +769,7 @@ err2:
         If tmpField Is Nothing Then
             Return Nothing
         End If
-        returnControl = CType(tmpField.GetValue(CurrentForm), System.ComponentModel.Component)
-        Return returnControl
+        Return tmpField.GetValue(CurrentForm)
     End Function
     Sub verificar_idiomas()
         Geral.tsIdioma.DropDownItems.Clear()
